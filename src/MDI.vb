@@ -745,7 +745,7 @@ Step1:
     End Sub
 
     Private Sub MenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem18.Click
-        Dim frm As New RoonmStatusViewer
+        Dim frm As New frmRoomStatus
         frm.Show()
     End Sub
 

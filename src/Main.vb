@@ -104,7 +104,7 @@ Module Main
 
     Public Sub main()
         Dim f As New MDI
-        f.Show()
+        Application.Run(f)
     End Sub
 
     ''' <summary>

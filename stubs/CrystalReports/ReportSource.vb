@@ -1,0 +1,20 @@
+' Crystal Reports stand-in (no Crystal Reports runtime here): the report cache contract that
+' the program's Cached* classes implement.
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.Shared
+
+Namespace CrystalDecisions.ReportSource
+
+    Public Interface ICachedReport
+        Property IsCacheable() As Boolean
+        Property ShareDBLogonInfo() As Boolean
+        Property CacheTimeOut() As TimeSpan
+        Function CreateReport() As ReportDocument
+        Function GetCustomizedCacheKey(ByVal request As RequestContext) As String
+    End Interface
+
+    Public NotInheritable Class CachedReportConstants
+        Public Shared ReadOnly DEFAULT_TIMEOUT As TimeSpan = TimeSpan.FromMinutes(10)
+    End Class
+
+End Namespace
