@@ -212,8 +212,8 @@ Public Class HTRoomMaster
     End Sub
 
     ''' <summary>
-    ''' Walks the whole result so the last row read is left in the fields. On an empty table the
-    ''' loop never runs, the fields stay as they were, and a stays 1.
+    ''' Walks the whole result so the last row read is left in the fields, and its position in
+    ''' recNumber. On an empty table the loop never runs and the fields stay as they were.
     ''' </summary>
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         cmd = New SqlCommand("select *from room_mast", cn)
@@ -240,7 +240,7 @@ Public Class HTRoomMaster
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
-        recNumber = a
+        recNumber = a - 1
         cn.Close()
     End Sub
 

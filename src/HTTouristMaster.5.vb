@@ -347,8 +347,8 @@ Partial Public Class HTTouristMaster
                 Exit Sub
             End If
             room_idd = ListView1.SelectedItems(0).SubItems(9).Text
-            rstart = Me.DateTimePicker5.Value
-            rend = Me.DateTimePicker4.Value
+            rstart = Me.DateTimePicker4.Value
+            rend = Me.DateTimePicker5.Value
 
             If rstart.Date > rend.Date Then
                 MsgBox("Check Date", MsgBoxStyle.Critical)

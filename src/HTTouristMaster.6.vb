@@ -32,7 +32,7 @@ Partial Public Class HTTouristMaster
         cn.Close()
     End Sub
     Private Sub check_date(ByVal room_id1 As String, ByVal Checkin As Date, ByVal checkOut As Date)
-        cmd = New SqlCommand("select * from reserve where ((start_date  between '" & DateTimePicker1.Value.Date & "' and '" & DateTimePicker3.Value.Date & "') or (end_date  between '" & DateTimePicker1.Value.Date & "' and '" & DateTimePicker3.Value.Date & "')) and (room_id = '" & room_id1 & "' ) and dept_id = '" & DeptId & "' ", cn)
+        cmd = New SqlCommand("select * from reserve where ((start_date  between '" & Checkin.Date & "' and '" & checkOut.Date & "') or (end_date  between '" & Checkin.Date & "' and '" & checkOut.Date & "')) and (room_id = '" & room_id1 & "' ) and dept_id = '" & DeptId & "' ", cn)
         rstate = Nothing
         If cn.State = ConnectionState.Open Then cn.Close()
         cn.Open()

@@ -107,7 +107,7 @@ l1:
                 ListView1.Items(count).SubItems.Add(IIf(dr.Item(8) = True, "*", ""))
 
 
-                ListView1.Items(count).SubItems.Add(dr.Item(9))
+                ListView1.Items(count).SubItems.Add(dr.Item(10))
 
                 count = count + 1
 

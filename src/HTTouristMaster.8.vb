@@ -404,15 +404,11 @@ Partial Public Class HTTouristMaster
         btnCancelReserve.BackColor = Color.Red
     End Sub
 
-    ''' <summary>
-    ''' This pair and the photo and sign pairs have no Handles clause, so they react only if they
-    ''' are attached to events somewhere else.
-    ''' </summary>
-    Private Sub btnDetailRefresh_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnDetailRefresh_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDetailRefresh.MouseLeave
         btnDetailRefresh.BackColor = Color.Gray
     End Sub
 
-    Private Sub btnDetailRefresh_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnDetailRefresh_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnDetailRefresh.MouseMove
         btnDetailRefresh.BackColor = Color.Red
     End Sub
 
@@ -479,19 +475,19 @@ Partial Public Class HTTouristMaster
         btnMCheckOut.BackColor = Color.Red
     End Sub
 
-    Private Sub btnPhoto_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnPhoto_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPhoto.MouseLeave
         btnPhoto.BackColor = Color.Gray
     End Sub
 
-    Private Sub btnPhoto_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnPhoto_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnPhoto.MouseMove
         btnPhoto.BackColor = Color.Red
     End Sub
 
-    Private Sub btnSing_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSing_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSing.MouseLeave
         btnSing.BackColor = Color.Gray
     End Sub
 
-    Private Sub btnSing_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnSing_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnSing.MouseMove
         btnSing.BackColor = Color.Red
     End Sub
 

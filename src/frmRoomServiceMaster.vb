@@ -146,9 +146,9 @@ Public Class frmRoomServiceMaster
     Private Sub frmRoomServiceMaster_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         adp = New SqlClient.SqlDataAdapter("Select Id,name from CostCenterMaster", cn)
         adp.Fill(ds, "CostCenterMaster")
-        cmbCostCenter.DataSource = ds
-        cmbCostCenter.DisplayMember = "CostCenterMaster.name"
-        cmbCostCenter.ValueMember = "CostCenterMaster.Id"
+        cmbCostCenter.DataSource = ds.Tables("CostCenterMaster")
+        cmbCostCenter.DisplayMember = "name"
+        cmbCostCenter.ValueMember = "Id"
 
         ListView4.Columns.Add("Name", 110, HorizontalAlignment.Center)
         ListView4.Columns.Add("Rate", 150, HorizontalAlignment.Center)

@@ -71,6 +71,7 @@ Public Class htvieverbill
         firstXr = New htbillReport
         ' Val keeps only the leading number, so "12a" filters on 12 and empty text on 0.
         firstXr.RecordSelectionFormula = "{Command.bill_no}=" & Val(txtBillNo.Text)
+        firstXr.SummaryInfo.ReportTitle = ReportTitle
 		CrystalReportViewer1.ReportSource = firstXr
 	End Sub
 

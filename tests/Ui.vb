@@ -1,9 +1,10 @@
 ' Test helper. Run the tests with the README's test command (tests/run).
 '   Ui.LogIn()            starts the SQL Server stand-in once, gives the test a fresh database, sets it
 '                         up through MDI (data/data, "SetUp DataBase"), logs in as s/s and returns MDI.
-'   Ui.Reply(...)         queues answers for the dialogs the program opens: a String for an InputBox, a
-'                         MsgBoxResult for a MsgBox. A dialog with no queued answer takes its default
-'                         (a MsgBox its first button, an InputBox its default text).
+'   Ui.Reply(...)         queues answers for the dialogs the program opens: a String for an InputBox or
+'                         a file dialog (the file's path), a MsgBoxResult for a MsgBox. A dialog with no
+'                         queued answer takes its default (a MsgBox its first button, an InputBox its
+'                         default text).
 '   Ui.Seen               the texts of every MsgBox and InputBox prompt shown since the last LogIn.
 '   Ui.Raise(c, "DoubleClick"[, e])  raises a control's event, as a user's click or key would.
 '   Ui.Rows(sql)          the rows of a query on the test's database.
@@ -79,7 +80,6 @@ Public Module Ui
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "hotel-test-" & port)
         IO.Directory.CreateDirectory(folder)
         server = Process.Start(New ProcessStartInfo("dotnet", """" & Environment.GetEnvironmentVariable("HOTEL_SQLSERVER") & """ " & port & " """ & folder & """") With {.UseShellExecute = False})
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not server.HasExited Then server.Kill()
         For tries = 1 To 100
             Try
                 Using client As New Net.Sockets.TcpClient("127.0.0.1", port)
@@ -93,7 +93,7 @@ Public Module Ui
         watcher.Start()
     End Sub
 
-    ' Answers the message and input boxes that the program opens modally, on their own thread.
+    ' Answers the message, input and file boxes that the program opens modally, on their own thread.
     Private Sub AnswerDialogs()
         Do
             Thread.Sleep(30)
@@ -101,7 +101,7 @@ Public Module Ui
                 For Each dialog As Form In Application.OpenForms
                     If Not dialog.Modal OrElse Not dialog.IsHandleCreated OrElse answered.Contains(dialog) Then Continue For
                     Dim isMessage = dialog.GetType().Name = "MessageBoxForm"
-                    If Not isMessage AndAlso dialog.GetType() IsNot GetType(Form) Then Continue For
+                    If Not isMessage AndAlso dialog.GetType() IsNot GetType(Form) AndAlso dialog.GetType().Name <> "DialogForm" Then Continue For
                     answered.Add(dialog)
                     Dim shown = dialog
                     dialog.BeginInvoke(New MethodInvoker(Sub() AnswerDialog(shown, isMessage)))
@@ -120,6 +120,10 @@ Public Module Ui
             Seen.Add(CStr(dialog.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialog)))
             Dim buttons = CType(dialog.GetType().GetField("buttons", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialog), Button())
             If given Is Nothing Then buttons(0).PerformClick() Else dialog.DialogResult = CType(given, DialogResult)
+        ElseIf dialog.GetType().Name = "DialogForm" Then
+            Dim picker = dialog.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialog)
+            Field(Of ComboBox)(picker, "fileNameComboBox").Text = CStr(given)
+            Field(Of Button)(picker, "openSaveButton").PerformClick()
         Else
             For Each part As Control In dialog.Controls
                 If TypeOf part Is Label Then Seen.Add(part.Text)
@@ -128,4 +132,8 @@ Public Module Ui
             dialog.DialogResult = DialogResult.OK
         End If
     End Sub
+
+    Private Function Field(Of T)(ByVal owner As Object, ByVal name As String) As T
+        Return CType(GetType(FileDialog).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(owner), T)
+    End Function
 End Module
