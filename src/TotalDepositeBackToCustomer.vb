@@ -52,48 +52,4 @@ Public Class TotalDepositeBackToCustomer
         End Set
     End Property
 
-    ''' <summary>
-    ''' Each SectionN maps by position to ReportDefinition.Sections, so the order must follow the
-    ''' sections in the .rpt file.
-    ''' </summary>
-    <Browsable(False)> _
-    <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
-    Public ReadOnly Property Section1() As CrystalDecisions.CrystalReports.Engine.Section
-        Get
-            Return Me.ReportDefinition.Sections(0)
-        End Get
-    End Property
-
-    <Browsable(False)> _
-    <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
-    Public ReadOnly Property Section2() As CrystalDecisions.CrystalReports.Engine.Section
-        Get
-            Return Me.ReportDefinition.Sections(1)
-        End Get
-    End Property
-
-    <Browsable(False)> _
-    <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
-    Public ReadOnly Property Section3() As CrystalDecisions.CrystalReports.Engine.Section
-        Get
-            Return Me.ReportDefinition.Sections(2)
-        End Get
-    End Property
-
-    <Browsable(False)> _
-    <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
-    Public ReadOnly Property Section4() As CrystalDecisions.CrystalReports.Engine.Section
-        Get
-            Return Me.ReportDefinition.Sections(3)
-        End Get
-    End Property
-
-    <Browsable(False)> _
-    <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
-    Public ReadOnly Property Section5() As CrystalDecisions.CrystalReports.Engine.Section
-        Get
-            Return Me.ReportDefinition.Sections(4)
-        End Get
-    End Property
-
 End Class

@@ -51,6 +51,8 @@ Public Class BookingTests
         Assert.Equal(1, Ui.Rows("select vaccant from room_mast where Roomname='101'").Rows(0)(0))
         Assert.Equal(0, f.ListView1.Items(0).ImageIndex)
         Assert.Equal("1", f.TextBox15.Text)
+        f.btnBill.PerformClick()
+        Assert.Equal("1", Application.OpenForms.OfType(Of htvieverbill)().Last().txtBillNo.Text)
     End Sub
 
     <Fact>
@@ -161,6 +163,11 @@ Public Class BookingTests
         f.txtamount.Text = "300"
         f.btnReserv.PerformClick()
         Assert.Equal(300, Ui.Rows("select Amount from reserve").Rows(0)(0))
+        f.btnReceiptR.PerformClick()
+        Dim receipt = Application.OpenForms.OfType(Of frmReservcationViewer)().Last()
+        receipt.txtRes.Text = "1"
+        receipt.btnShow.PerformClick()
+        Assert.Contains("{Command.Id}=1", receipt.CrystalReportViewer2.Text)
 
         Ui.Reply("99")
         f.btnCancelReserve.PerformClick()
