@@ -5,8 +5,6 @@ Imports CrystalDecisions.Shared
 Imports CrystalDecisions.ReportSource
 Imports CrystalDecisions.CrystalReports.Engine
 Imports System
-Imports System.ComponentModel
-Imports System.Drawing.Design
 
 ''' <summary>
 ''' Typed wrapper for the TotalDepositeBackToCustomer.rpt report embedded in the assembly.
