@@ -9,7 +9,7 @@ Partial Public Class HTTouristMaster
     ''' TextBox10 stays as it is.
     ''' </summary>
     Private Sub TextClear()
-        For Each c As Control In New Control() {txtName, txtAdd, txtCity, txtDist, txtPin, txtPhone, txtProfe, txtTotalPerson, txtnationality, txtMobile, txtFrom, txtPOV, txtamount, txtcheckno, txtExtraBed, txtMale, txtFemale, txtChild, txtTouristId}
+        For Each c As Control In New Control() {txtName, txtAdd, txtCity, txtDist, txtPin, txtPhone, txtProfe, txtId, txtTotalPerson, txtnationality, txtMobile, txtFrom, txtPOV, txtamount, txtcheckno, txtExtraBed, txtMale, txtFemale, txtChild, txtTouristId}
             c.Text = ""
         Next
         ListView4.Items.Clear()
@@ -191,7 +191,7 @@ Partial Public Class HTTouristMaster
         ListItem1 = ListView4.SelectedItems(0)
         blItemAddEvent = (ListItem1.Text = "[Add]")
         txtname1.Text = IIf(blItemAddEvent, "", ListItem1.Text)
-        cmbGender.SelectedIndex = cmbGender.FindStringExact(ListItem1.SubItems(1).Text)
+        cmbGender.Text = ListItem1.SubItems(1).Text
         txtAge.Text = ListItem1.SubItems(2).Text
         GroupBox3.Visible = True
         GroupBox3.BringToFront()

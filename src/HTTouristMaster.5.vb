@@ -410,11 +410,10 @@ Partial Public Class HTTouristMaster
             End If
             cn.Open()
 
-            ' Re-Reserve changes only the amount and cheque number of the first row in ListView3.
-            ' That list must hold at least one row. Subitem 0 is the reservation id and subitem 12
-            ' is the room id.
-            bCount = ListView3.Items(0).SubItems(0).Text
-            rcount = ListView3.Items(0).SubItems(12).Text
+            ' Re-Reserve changes only the amount and cheque number of the row of ListView3 that was
+            ' double-clicked. Subitem 0 is the reservation id and subitem 12 is the room id.
+            bCount = ListView3.SelectedItems(0).SubItems(0).Text
+            rcount = ListView3.SelectedItems(0).SubItems(12).Text
 
             strselect = "update reserve set amount=@amount , checkNo=@checkno where id=" & bCount & " and room_id =" & rcount & ""
             cmd = New SqlCommand(strselect, cn)

@@ -2177,19 +2177,6 @@ Partial Class HTTouristMaster
         Me.ImageList1.ImageStream = CType(resources.GetObject("ImageList1.ImageStream"), System.Windows.Forms.ImageListStreamer)
         Me.ImageList1.TransparentColor = System.Drawing.Color.Transparent
         '
-        'ToolTip1
-        '
-        Me.ToolTip1.SetToolTip(Me.ListView1, "Double-click a room to open it; right-click for details or icons")
-        Me.ToolTip1.SetToolTip(Me.btnExpand, "Show the room board full screen")
-        Me.ToolTip1.SetToolTip(Me.btnExpand1, "Show the reservations full screen")
-        Me.ToolTip1.SetToolTip(Me.DateTimePicker4, "Reserve from")
-        Me.ToolTip1.SetToolTip(Me.DateTimePicker5, "Reserve to")
-        Me.ToolTip1.SetToolTip(Me.txtOldCustomer, "First letters of the guest's name")
-        Me.ToolTip1.SetToolTip(Me.ListView4, "Press Enter on a row to edit it, on [Add] to add a person")
-        Me.ToolTip1.SetToolTip(Me.ListView3, "Double-click a reservation to take it up (Re-Reserve)")
-        Me.ToolTip1.SetToolTip(Me.btnMDeposite, "Deposit for all open rooms of this guest")
-        Me.ToolTip1.SetToolTip(Me.btnMCheckOut, "Check out all open rooms of this guest")
-        '
         'OpenFileDialog1
         '
         Me.OpenFileDialog1.Filter = "Images|*.jpg;*.jpeg;*.bmp;*.gif;*.png|All Files|*.*"

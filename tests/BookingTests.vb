@@ -17,10 +17,14 @@ Public Class BookingTests
         Ui.Raise(f.ListView1, "DoubleClick")
     End Sub
 
-    Private Sub AddPerson(ByVal f As HTTouristMaster, ByVal name As String, ByVal gender As String, ByVal age As String)
+    Private Sub EnterOnPerson(ByVal f As HTTouristMaster, ByVal row As Integer)
         f.ListView4.SelectedItems.Clear()
-        f.ListView4.Items(f.ListView4.Items.Count - 1).Selected = True
+        f.ListView4.Items(row).Selected = True
         Ui.Raise(f.ListView4, "KeyDown", New KeyEventArgs(Keys.Enter))
+    End Sub
+
+    Private Sub AddPerson(ByVal f As HTTouristMaster, ByVal name As String, ByVal gender As String, ByVal age As String)
+        EnterOnPerson(f, f.ListView4.Items.Count - 1)
         f.txtname1.Text = name
         f.cmbGender.Text = gender
         f.txtAge.Text = age
@@ -64,7 +68,10 @@ Public Class BookingTests
         Assert.Equal({1, 500D, 0D, 7, 0D, 500D}, Ui.Rows("select a.head_id,a.amt_cr,a.amt_dr,b.head_id,b.amt_cr,b.amt_dr from billing_detail a, billing_detail b where a.id=1 and b.id=2").Rows(0).ItemArray)
         Assert.Equal("500", f.LblDeposite.Text)
         Assert.Equal(500, Ui.Rows("select Deposite from tourist_mast").Rows(0)(0))
-        Assert.True(Application.OpenForms.OfType(Of htFrmDepositeViewer)().Any())
+        ' The receipt names this bill and the deposit's head 1 row.
+        Dim receipt = Application.OpenForms.OfType(Of htFrmDepositeViewer)().Last()
+        receipt.btnShow.PerformClick()
+        Assert.Contains("Selection: {Command.bill_no}=1 and {Command.id}=1", receipt.CrystalReportViewer1.Text)
     End Sub
 
     <Fact>
@@ -155,14 +162,18 @@ Public Class BookingTests
         f.btnReserv.PerformClick()
         Assert.Contains("Room Reseved", Ui.Seen)
         Assert.Equal({3, "Ravi", Today.AddDays(2), Today.AddDays(4)}, Ui.Rows("select room_id,party_name,start_date,end_date from reserve").Rows(0).ItemArray)
-        Assert.Equal(1, f.ListView3.Items.Count)
+        f.txtName.Text = "Mohan"
+        f.DateTimePicker4.Value = Today.AddDays(6)
+        f.DateTimePicker5.Value = Today.AddDays(8)
+        f.btnReserv.PerformClick()
+        Assert.Equal(2, f.ListView3.Items.Count)
 
-        f.ListView3.Items(0).Selected = True
+        f.ListView3.Items(1).Selected = True
         Ui.Raise(f.ListView3, "DoubleClick")
         Assert.Equal("Re-Reserve", f.btnReserv.Text)
         f.txtamount.Text = "300"
         f.btnReserv.PerformClick()
-        Assert.Equal(300, Ui.Rows("select Amount from reserve").Rows(0)(0))
+        Assert.Equal({2}, Ui.Rows("select Id from reserve where Amount=300").Rows.Cast(Of DataRow)().Select(Function(r) r(0)).ToArray())
         f.btnReceiptR.PerformClick()
         Dim receipt = Application.OpenForms.OfType(Of frmReservcationViewer)().Last()
         receipt.txtRes.Text = "1"
@@ -174,8 +185,8 @@ Public Class BookingTests
         Assert.Contains("Wrong Id", Ui.Seen)
         Ui.Reply("1")
         f.btnCancelReserve.PerformClick()
-        Assert.Equal(0, Ui.Rows("select * from reserve").Rows.Count)
-        Assert.Equal(0, f.ListView3.Items.Count)
+        Assert.Equal(1, Ui.Rows("select * from reserve").Rows.Count)
+        Assert.Equal(1, f.ListView3.Items.Count)
     End Sub
 
     <Fact>
@@ -226,8 +237,16 @@ Public Class BookingTests
         Pick(f, "101")
         Assert.Equal({"Anil", "Sita", "[Add]"}, f.ListView4.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
         Assert.Equal({"1", "1", "0"}, {f.txtMale.Text, f.txtFemale.Text, f.txtChild.Text})
-        AddPerson(f, "", "Child", "5")
+        AddPerson(f, "", "Boy", "5")
         Assert.Contains(" Blank Value Not Alloud", Ui.Seen)
+        f.btncancel1.PerformClick()
+        ' [Add] opens with an empty gender box, even after text typed there that is no item; a
+        ' person's row opens with that person's gender.
+        EnterOnPerson(f, 2)
+        Assert.Equal("", f.cmbGender.Text)
+        f.btncancel1.PerformClick()
+        EnterOnPerson(f, 0)
+        Assert.Equal("Male", f.cmbGender.Text)
         f.btncancel1.PerformClick()
         AddPerson(f, "Raju", "Child", "5")
         Assert.Equal("1", f.txtChild.Text)
@@ -248,7 +267,10 @@ Public Class BookingTests
         Assert.Equal("Delhi", f.ListView5.Items(0).SubItems(2).Text)
         f.btnOkOldCustomer.PerformClick()
         Assert.False(f.GroupBox9.Visible)
-        Assert.Equal({"Anil", "Delhi", "Indian", "987"}, {f.txtName.Text, f.txtAdd.Text, f.txtnationality.Text, f.txtMobile.Text})
+        Assert.Equal({"Anil", "Delhi", "Indian", "987", "2"}, {f.txtName.Text, f.txtAdd.Text, f.txtnationality.Text, f.txtMobile.Text, f.txtId.Text})
+        ' The next room's guest starts with empty fields, No. of Days too.
+        Pick(f, "103")
+        Assert.Equal({"", ""}, {f.txtName.Text, f.txtId.Text})
     End Sub
 
     <Fact>

@@ -30,21 +30,6 @@ Public Class ScreenTests
     End Sub
 
     <Fact>
-    Public Sub DepositeRightAfterADepositShowsOnlyThatDeposit()
-        Ui.LogIn()
-        Book()
-        intBill_No = "5"
-        intdeposite_id = 7
-        DepositType = 1
-        Dim viewer As New htFrmDepositeViewer
-        viewer.Show()
-        viewer.btnShow.PerformClick()
-        Assert.Contains("htCusDeposit.rpt", viewer.CrystalReportViewer1.Text)
-        Assert.Contains("Selection: {Command.bill_no}=5 and {Command.id}=7", viewer.CrystalReportViewer1.Text)
-        viewer.Close()
-    End Sub
-
-    <Fact>
     Public Sub DepositeForwordShowsTheTotalDepositReport()
         Dim window = Ui.LogIn()
         Book()

@@ -80,6 +80,8 @@ Public Module Ui
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "hotel-test-" & port)
         IO.Directory.CreateDirectory(folder)
         server = Process.Start(New ProcessStartInfo("dotnet", """" & Environment.GetEnvironmentVariable("HOTEL_SQLSERVER") & """ " & port & " """ & folder & """") With {.UseShellExecute = False})
+        ' tests/run ends the stand-in by this process id.
+        IO.File.WriteAllText(Environment.GetEnvironmentVariable("HOTEL_SQLSERVER_PID"), CStr(server.Id))
         For tries = 1 To 100
             Try
                 Using client As New Net.Sockets.TcpClient("127.0.0.1", port)

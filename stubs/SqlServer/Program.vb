@@ -417,12 +417,12 @@ Module Program
 
         Private Shared Function Kind(type As String) As String
             Select Case Database.BaseType(type)
-                Case "int", "smallint", "tinyint" : Return "int"
+                Case "int" : Return "int"
                 Case "bigint" : Return "bigint"
                 Case "bit" : Return "bit"
-                Case "decimal", "numeric", "money", "smallmoney" : Return "decimal"
-                Case "float", "real" : Return "float"
-                Case "datetime", "smalldatetime", "date", "datetime2" : Return "datetime"
+                Case "decimal", "numeric", "money" : Return "decimal"
+                Case "float" : Return "float"
+                Case "datetime" : Return "datetime"
                 Case Else : Return "nvarchar"
             End Select
         End Function

@@ -52,11 +52,8 @@ Public Class Database
                         End Try
                     End Function
         Db.CreateFunction(Of Object, String, Object)("tsconv", Function(v, t) guard(Function() Conv(v, t)), True)
-        Db.CreateFunction("getdate", Function() Iso(DateTime.Now), False)
-        Db.CreateFunction(Of Object, Object)("year", Function(v) guard(Function() DatePart(v, "y")), True)
         Db.CreateFunction(Of Object, Object)("month", Function(v) guard(Function() DatePart(v, "m")), True)
         Db.CreateFunction(Of Object, Object)("day", Function(v) guard(Function() DatePart(v, "d")), True)
-        Db.CreateFunction(Of Object, Object)("len", Function(v) If(IsNull(v), Nothing, CObj(CLng(Convert.ToString(v, Inv).TrimEnd(" "c).Length))), True)
         Using c = Db.CreateCommand()
             c.CommandText = "PRAGMA journal_mode=WAL"
             c.ExecuteNonQuery()
@@ -316,8 +313,8 @@ Public Class Database
                 i = j
             Else
                 Dim two = If(i + 1 < sql.Length, sql.Substring(i, 2), "")
-                If {"<=", ">=", "<>", "!=", "!<", "!>"}.Contains(two) Then
-                    toks.Add(New Tok("o"c, If(two = "!<", ">=", If(two = "!>", "<=", two))))
+                If {"<=", ">=", "<>", "!="}.Contains(two) Then
+                    toks.Add(New Tok("o"c, two))
                     i += 2
                 Else
                     toks.Add(New Tok("o"c, c.ToString()))
@@ -397,28 +394,14 @@ Public Class Database
 
     Private Function Translate(toks As List(Of Tok)) As List(Of Tok)
         toks = DropDbo(toks)
-        Dim limit As String = Nothing
         Dim i = 0
         Do While i < toks.Count
-            If IsWord(toks, i, "ISNULL") AndAlso IsOp(toks, i + 1, "(") Then
-                toks(i) = New Tok("i"c, "IFNULL")
-            ElseIf IsWord(toks, i, "TOP") AndAlso (IsWord(toks, i - 1, "SELECT") OrElse IsWord(toks, i - 1, "DISTINCT")) Then
-                Dim e = If(IsOp(toks, i + 1, "("), CloseOf(toks, i + 1), i + 1)
-                limit = Emit(toks.GetRange(i + 1, e - i))
-                toks.RemoveRange(i, e - i + 1)
-                Continue Do
-            ElseIf (IsWord(toks, i, "CONVERT") OrElse IsWord(toks, i, "CAST")) AndAlso IsOp(toks, i + 1, "(") Then
-                ' CONVERT(type, expr[, style]) and CAST(expr AS type) -> tsconv(expr, 'type')
+            If IsWord(toks, i, "CONVERT") AndAlso IsOp(toks, i + 1, "(") Then
+                ' CONVERT(type, expr[, style]) -> tsconv(expr, 'type')
                 Dim e = CloseOf(toks, i + 1)
                 Dim inner = toks.GetRange(i + 2, e - i - 2)
                 Dim parts = SplitTop(inner, Function(t) t.Kind = "o"c AndAlso t.Text = ",")
-                Dim typeToks As List(Of Tok), expr As List(Of Tok)
-                If IsWord(toks, i, "CONVERT") Then
-                    typeToks = parts(0) : expr = parts(1)
-                Else
-                    Dim k = inner.FindLastIndex(Function(t) t.Kind = "i"c AndAlso t.Text.ToUpperInvariant() = "AS")
-                    expr = inner.GetRange(0, k) : typeToks = inner.GetRange(k + 1, inner.Count - k - 1)
-                End If
+                Dim typeToks = parts(0), expr = parts(1)
                 Dim repl As New List(Of Tok) From {New Tok("i"c, "tsconv"), New Tok("o"c, "(")}
                 repl.AddRange(expr)
                 repl.Add(New Tok("o"c, ","))
@@ -448,7 +431,6 @@ Public Class Database
             cols.Add(New Tok("o"c, ")"))
             toks.InsertRange(ti + 1, cols)
         End If
-        If limit IsNot Nothing Then toks.AddRange({New Tok("i"c, "LIMIT"), New Tok("n"c, limit)})
         Return toks
     End Function
 
@@ -532,7 +514,7 @@ Public Class Database
         Dim dateCols As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
         For Each t In Tables.Values
             For Each c In t
-                If c(1).StartsWith("date") OrElse c(1) = "smalldatetime" Then dateCols.Add(c(0))
+                If c(1).StartsWith("datetime") Then dateCols.Add(c(0))
             Next
         Next
         Dim isDateCol = Function(j As Integer) IsName(toks, j) AndAlso dateCols.Contains(toks(j).Text) AndAlso Not IsOp(toks, j + 1, "(") AndAlso Not IsOp(toks, j + 1, ".")
@@ -592,13 +574,10 @@ Public Class Database
         Return n >= 2 AndAlso IsName(item, n - 1) AndAlso Not IsWord(item, n - 1, "END") AndAlso (item(n - 2).Kind <> "o"c OrElse IsOp(item, n - 2, ")"))
     End Function
 
-    ''' <summary>An expression's type as SQL Server gives it: COUNT, MONTH, DAY, YEAR and LEN are
-    ''' int, CONVERT and CAST their target; otherwise the type of highest precedence among the
+    ''' <summary>An expression's type as SQL Server gives it: CONVERT gives its target; otherwise the type of highest precedence among the
     ''' columns it names (SUM of a decimal stays decimal).</summary>
     Private Function ExprType(item As List(Of Tok), stmt As List(Of Tok)) As String
         If IsOp(item, 1, "(") Then
-            If IsWord(item, 0, "COUNT", "MONTH", "DAY", "YEAR", "LEN") Then Return "int"
-            If IsWord(item, 0, "GETDATE") Then Return "datetime"
             If IsWord(item, 0, "tsconv") Then Return item(CloseOf(item, 1) - 1).Text
         End If
         Dim inStmt = stmt.Where(Function(t) IsNameTok(t) AndAlso Tables.ContainsKey(t.Text)).Select(Function(t) t.Text).ToList()
@@ -614,7 +593,6 @@ Public Class Database
         Next
         If best IsNot Nothing AndAlso Regex.IsMatch(best, "^(decimal|numeric)") Then
             If IsWord(item, 0, "SUM") Then best = "decimal(38," & Scale(best) & ")"
-            If IsWord(item, 0, "AVG") Then best = "decimal(38,6)"
         End If
         Return best
     End Function
@@ -625,7 +603,7 @@ Public Class Database
 
     Private Shared Function Rank(type As String) As Integer
         Dim b = BaseType(type)
-        Dim order = {"bit", "tinyint", "smallint", "int", "bigint", "smallmoney", "money", "decimal", "numeric", "real", "float", "date", "smalldatetime", "datetime"}
+        Dim order = {"bit", "int", "bigint", "money", "decimal", "numeric", "float", "datetime"}
         Return Array.IndexOf(order, b)
     End Function
 
@@ -678,7 +656,7 @@ Public Class Database
         Dim s = TryCast(v, String)
         Dim text = If(s Is Nothing, Nothing, s.Trim())
         Select Case BaseType(type)
-            Case "datetime", "smalldatetime", "date", "datetime2"
+            Case "datetime"
                 If s IsNot Nothing Then Return ParseDate(s)
                 Return New DateTime(1900, 1, 1).AddDays(Convert.ToDouble(v, Inv))
             Case "bit"
@@ -690,7 +668,7 @@ Public Class Database
                     Return d <> 0
                 End If
                 Return Convert.ToDouble(v, Inv) <> 0
-            Case "int", "smallint", "tinyint", "bigint"
+            Case "int", "bigint"
                 Dim n As Long
                 If text IsNot Nothing Then
                     If text <> "" AndAlso Not Long.TryParse(text, NumberStyles.Integer, Inv, n) Then Throw ConvError(s, BaseType(type))
@@ -700,7 +678,7 @@ Public Class Database
                 If BaseType(type) = "bigint" Then Return n
                 If n < Integer.MinValue OrElse n > Integer.MaxValue Then Throw New SqlError(8115, "Arithmetic overflow error converting expression to data type int.")
                 Return CInt(n)
-            Case "decimal", "numeric", "money", "smallmoney"
+            Case "decimal", "numeric", "money"
                 Dim d As Decimal
                 If text IsNot Nothing Then
                     If Not Decimal.TryParse(text, NumberStyles.Float, Inv, d) Then Throw New SqlError(8114, "Error converting data type varchar to numeric.")
@@ -708,7 +686,7 @@ Public Class Database
                     d = Convert.ToDecimal(v, Inv)
                 End If
                 Return Math.Round(d, Scale(type), MidpointRounding.AwayFromZero) + New Decimal(0, 0, 0, False, CByte(Scale(type)))
-            Case "float", "real"
+            Case "float"
                 If text IsNot Nothing Then
                     Dim d As Double
                     If text = "" Then Return 0.0
@@ -746,7 +724,7 @@ Public Class Database
     Private Shared Function DatePart(v As Object, part As String) As Object
         If IsNull(v) Then Return Nothing
         Dim d = CDate(ToClr(v, "datetime"))
-        Return CLng(If(part = "y", d.Year, If(part = "m", d.Month, d.Day)))
+        Return CLng(If(part = "m", d.Month, d.Day))
     End Function
 
     ''' <summary>Date text as SQL Server reads it: year first ('2026/12/05', '1999-11-11 00:00:00')
