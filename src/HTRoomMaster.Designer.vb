@@ -392,7 +392,7 @@ Partial Class HTRoomMaster
         'CheckBox5
         '
         Me.CheckBox5.ForeColor = System.Drawing.Color.Red
-        Me.CheckBox5.Location = New System.Drawing.Point(128, 304)
+        Me.CheckBox5.Location = New System.Drawing.Point(128, 284)
         Me.CheckBox5.Name = "CheckBox5"
         Me.CheckBox5.Size = New System.Drawing.Size(192, 16)
         Me.CheckBox5.TabIndex = 10

@@ -125,10 +125,10 @@ Public Class HTRoomMaster
         Dim dr As SqlDataReader
         Dim x As Integer
         x = MsgBox("Sure To Delete Room ?", MsgBoxStyle.YesNo)
-        ' Matches on roomname, not id, so every row sharing that name is removed. The command
-        ' only runs if the user answered Yes.
-        cmd = New SqlCommand("delete from room_mast where roomname= @roomname", cn)
-        cmd.Parameters.AddWithValue("@roomname", txtRoomName.Text)
+        ' Matches on the id of the shown row, so another room of the same name stays. The
+        ' command only runs if the user answered Yes.
+        cmd = New SqlCommand("delete from room_mast where id= @id", cn)
+        cmd.Parameters.AddWithValue("@id", StorRoomId)
         If x = vbYes Then
             If cn.State = ConnectionState.Open Then cn.Close()
             cn.Open()
@@ -320,7 +320,6 @@ Public Class HTRoomMaster
                 CheckBox3.CheckState = IIf(dr.Item(6), CheckState.Checked, CheckState.Unchecked)
                 CheckBox4.CheckState = IIf(dr.Item(7), CheckState.Checked, CheckState.Unchecked)
                 CheckBox5.CheckState = IIf(dr.Item(8), CheckState.Checked, CheckState.Unchecked)
-                recNumber = dr(10)
                 StorRoomId = dr(10)
             End While
 
@@ -346,7 +345,6 @@ Public Class HTRoomMaster
                 CheckBox3.CheckState = IIf(dr.Item(6), CheckState.Checked, CheckState.Unchecked)
                 CheckBox4.CheckState = IIf(dr.Item(7), CheckState.Checked, CheckState.Unchecked)
                 CheckBox5.CheckState = IIf(dr.Item(8), CheckState.Checked, CheckState.Unchecked)
-                recNumber = dr(10)
                 StorRoomId = dr(10)
             End While
 
@@ -355,6 +353,12 @@ Public Class HTRoomMaster
         End Try
         dr.Close()
         cn.Close()
+        ' NEXT and PREVIOUS count positions in "select * from room_mast", so the shown row's
+        ' position there is looked up by its id.
+        CONNECT("select * from room_mast", "room_mast")
+        For recNumber = 1 To DATA.Tables(0).Rows.Count
+            If DATA.Tables(0).Rows(recNumber - 1)(10) = StorRoomId Then Exit For
+        Next
     End Sub
 
     ''' <summary>
@@ -445,8 +449,8 @@ Public Class HTRoomMaster
     End Sub
 
     ''' <summary>
-    ''' Called after insert and delete as well, so it reloads the grid and shows the first row.
-    ''' recNumber is left unchanged.
+    ''' Called after insert and delete as well, so it reloads the grid and shows the first row,
+    ''' whose position recNumber then holds.
     ''' </summary>
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
         listrefress()
@@ -474,6 +478,8 @@ Public Class HTRoomMaster
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
+        recNumber = 1
+        cn.Close()
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

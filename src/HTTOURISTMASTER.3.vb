@@ -148,10 +148,26 @@ Partial Public Class HTTouristMaster
             cmd2.Parameters.AddWithValue("@roomname", str)
             cmd2.ExecuteNonQuery()
             cn.Close()
-
+            st = "0"
         End If
 
         reslist_refresh(id, str)
+
+        If (cn.State = ConnectionState.Open) Then cn.Close()
+        cn.Open()
+        ' The next free bill number is the highest bill_no plus one, or 1 when billing_head has no
+        ' rows. A room that is free then picks it up through txtlastbillno.
+        strselect = "SELECT MAX(bill_no) AS billNo  FROM billing_head"
+        cmd = New SqlClient.SqlCommand(strselect, cn)
+        dr1 = cmd.ExecuteReader(CommandBehavior.Default)
+        While dr1.Read
+            If IsDBNull(dr1(0)) Then
+                txtlastbillno.Text = 1
+            Else
+                txtlastbillno.Text = Val(dr1(0)) + 1
+            End If
+        End While
+        cn.Close()
 
         ' A vaccant value of 0 means the room is free, so only booking is enabled. A value of 1
         ' means the room is occupied, so the deposit, extra-bed, checkout, extra-charge and
@@ -231,21 +247,6 @@ Partial Public Class HTTouristMaster
             Call DISPLAY()
         End If
 
-        If (cn.State = ConnectionState.Open) Then cn.Close()
-        cn.Open()
-        ' The next free bill number is the highest bill_no plus one, or 1 when billing_head has no
-        ' rows. A room that is free then picks it up through txtlastbillno.
-        strselect = "SELECT MAX(bill_no) AS billNo  FROM billing_head"
-        cmd = New SqlClient.SqlCommand(strselect, cn)
-        dr1 = cmd.ExecuteReader(CommandBehavior.Default)
-        While dr1.Read
-            If IsDBNull(dr1(0)) Then
-                txtlastbillno.Text = 1
-            Else
-                txtlastbillno.Text = Val(dr1(0)) + 1
-            End If
-        End While
-        cn.Close()
         txtTotalPerson.Focus()
     End Sub
 #End Region
@@ -451,7 +452,7 @@ Partial Public Class HTTouristMaster
         cn.Close()
         ' Adds the entered amount to the guest's stored deposit. For example, a stored 500 plus an
         ' entered 200 writes 700. A null stored value counts as 0.
-        Depositefunction(st)
+        Depositefunction(intDepositeVal)
         ' Set before the receipt viewer is shown.
         intBill_No = txtBillNo.Text
 

@@ -63,8 +63,6 @@ Partial Public Class HTTouristMaster
         Dim deposit As Double
         Dim roomStatus As Integer
 
-        ss = ss - deposit
-
         ' Checkout only continues when rent_gen(False) returns False and st is not 1.
         If rent_gen(False) Then
 
@@ -87,7 +85,7 @@ Partial Public Class HTTouristMaster
             While dr.Read
                 deposit = dr(4) - dr(5) + deposit
             End While
-
+            ss = ss - deposit
 
             cn.Close()
             If cn.State = ConnectionState.Open Then

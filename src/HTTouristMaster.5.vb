@@ -55,7 +55,8 @@ Partial Public Class HTTouristMaster
             cn.Open()
             ' This update must run before the billing_head row is read below, so that read sees
             ' the checkout date picked on screen rather than the stored one.
-            cmd = New SqlCommand("update billing_head set check_out_date = '" & Me.DateTimePicker3.Value & "' where id = @id ", cn)
+            cmd = New SqlCommand("update billing_head set check_out_date = @check_out_date where id = @id ", cn)
+            cmd.Parameters.AddWithValue("@check_out_date", Me.DateTimePicker3.Value)
             cmd.Parameters.AddWithValue("@id", TextBox15.Text)
             cmd.ExecuteNonQuery()
             cn.Close()
@@ -95,6 +96,7 @@ Partial Public Class HTTouristMaster
             End While
 
             ss = Over12(check_in_date, new_check_date)
+            no_day_diff = DateDiff(DateInterval.Day, check_in_date.Date, new_check_date.Date)
 
             If no_day_diff < 0 Then
 
@@ -105,7 +107,8 @@ Partial Public Class HTTouristMaster
                     cn.Close()
                 End If
                 cn.Open()
-                cmd = New SqlCommand("update billing_head set check_out_date = '" & checkout1 & "' where id = @id ", cn)
+                cmd = New SqlCommand("update billing_head set check_out_date = @check_out_date where id = @id ", cn)
+                cmd.Parameters.AddWithValue("@check_out_date", checkout1)
                 cmd.Parameters.AddWithValue("@id", TextBox15.Text)
                 cmd.ExecuteNonQuery()
                 cn.Close()
@@ -126,7 +129,8 @@ Partial Public Class HTTouristMaster
                         cn.Close()
                     End If
                     cn.Open()
-                    cmd = New SqlCommand("update billing_head set check_out_date = '" & checkout1 & "' where id = @id ", cn)
+                    cmd = New SqlCommand("update billing_head set check_out_date = @check_out_date where id = @id ", cn)
+                    cmd.Parameters.AddWithValue("@check_out_date", checkout1)
                     cmd.Parameters.AddWithValue("@id", TextBox15.Text)
                     cmd.ExecuteNonQuery()
                     cn.Close()
@@ -191,7 +195,7 @@ Partial Public Class HTTouristMaster
         dr1 = cmd.ExecuteReader(CommandBehavior.Default)
         If dr1.HasRows = False Then
             dr1.Close()
-            strselect = "insert into  " & TraHeadTable & " (VNo,DATE,DipartmentId) values('" & VNo & "','" & Today & " '," & DeptId & " )"
+            strselect = "insert into  " & TraHeadTable & " (VNo,DATE,DipartmentId) values('" & VNo & "','" & DateSerial(Today.Year, mn, dy) & " '," & DeptId & " )"
             cmd = New SqlCommand(strselect, cn1)
             cmd.ExecuteNonQuery()
         End If
@@ -226,6 +230,7 @@ Partial Public Class HTTouristMaster
                 strselect = " update  " & TraTable & "  set Credit=" & Math.Abs(amt) & ", Debit= 0 where TraheadId=" & trahid & " and AccountId=" & acid
             End If
         End If
+        dr1.Close()
         cmd = New SqlCommand(strselect, cn1)
         cmd.ExecuteNonQuery()
         cn1.Close()
@@ -298,7 +303,7 @@ Partial Public Class HTTouristMaster
         cn.Close()
 
         ' The stay moves only if billing_head still has both this bill id and the current room.
-        ' Otherwise nothing is changed, but both room_mast updates below still run.
+        ' Otherwise nothing is changed: the room_mast updates and the history entry are skipped.
         cmd = New SqlCommand("update billing_head set room_id = '" & roomname & "' where room_id = '" & Val(Me.TextBox10.Text) & "' and id = '" & Val(Me.TextBox15.Text) & "' ", cn)
         ' The old room gets vaccant = 0 and the new room gets vaccant = 1. This flag is what the
         ' check on column 9 reads on the next change.
@@ -308,7 +313,10 @@ Partial Public Class HTTouristMaster
             cn.Close()
         End If
         cn.Open()
-        cmd.ExecuteNonQuery()
+        If cmd.ExecuteNonQuery() = 0 Then
+            cn.Close()
+            Exit Sub
+        End If
         cmd1.ExecuteNonQuery()
         cmd2.ExecuteNonQuery()
         cn.Close()

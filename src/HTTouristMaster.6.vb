@@ -84,7 +84,7 @@ Partial Public Class HTTouristMaster
             btnCheckIn.Enabled = False
             Exit Sub
         End If
-        If (txtTouristId.Text = 0 Or txtBillNo.Text = 0) Then
+        If (Val(txtTouristId.Text) = 0 Or Val(txtBillNo.Text) = 0) Then
             MsgBox(" Please Try Again", 16)
             Exit Sub
         End If
@@ -110,7 +110,7 @@ Partial Public Class HTTouristMaster
         bool = True
         cmd = New SqlCommand("update room_mast set vaccant = 1  where id = '" & room_id & "' ", cn)
         cmd.ExecuteNonQuery()
-        cmd3 = New SqlCommand("select Id from billing_head ", cn)
+        cmd3 = New SqlCommand("select MAX(Id) from billing_head ", cn)
         dr1 = cmd3.ExecuteReader
         While dr1.Read
             Me.TextBox15.Text = dr1(0)
@@ -263,7 +263,7 @@ Partial Public Class HTTouristMaster
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button25.Text)
-        d1 = i & "/" & IntMonth & "/" & intYear
+        d1 = DateSerial(intYear, IntMonth, i)
         Call RefreshButton()
         Button25.BackColor = Color.Red
         Call ListViewRefreshDateWise(d1)
@@ -273,7 +273,7 @@ Partial Public Class HTTouristMaster
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button26.Text)
-        d1 = i & "/" & IntMonth & "/" & intYear
+        d1 = DateSerial(intYear, IntMonth, i)
         Call RefreshButton()
         Button26.BackColor = Color.Red
         Call ListViewRefreshDateWise(d1)
@@ -283,7 +283,7 @@ Partial Public Class HTTouristMaster
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button2.Text)
-        d1 = i & "/" & IntMonth & "/" & intYear
+        d1 = DateSerial(intYear, IntMonth, i)
         Call RefreshButton()
         Button2.BackColor = Color.Red
         Call ListViewRefreshDateWise(d1)

@@ -166,10 +166,8 @@ l1:
         intYear = cmbYear.SelectedIndex + 2007
         ' The button caption must be the day number, because Val reads it as the day.
         i = Val(Button1.Text)
-        ' The string puts the day first, so turning it into a Date only gives the intended day
-        ' under a day-first culture; under a month-first culture, a day above 12 cannot be a
-        ' month.
-        d1 = i & "/" & IntMonth & "/" & intYear
+        ' The date is built from its parts, so it is the same day whatever the culture.
+        d1 = DateSerial(intYear, IntMonth, i)
         RefreshButton()
         Button1.BackColor = Color.Red
         ListViewRefreshDateWise(d1)
@@ -179,7 +177,7 @@ l1:
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button3.Text)
-        d1 = i & "/" & IntMonth & "/" & intYear
+        d1 = DateSerial(intYear, IntMonth, i)
         RefreshButton()
         Button3.BackColor = Color.Red
         ListViewRefreshDateWise(d1)
@@ -189,7 +187,7 @@ l1:
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button4.Text)
-        d1 = i & "/" & IntMonth & "/" & intYear
+        d1 = DateSerial(intYear, IntMonth, i)
         RefreshButton()
         Button4.BackColor = Color.Red
         ListViewRefreshDateWise(d1)
@@ -199,7 +197,7 @@ l1:
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button5.Text)
-        d1 = i & "/" & IntMonth & "/" & intYear
+        d1 = DateSerial(intYear, IntMonth, i)
         RefreshButton()
         Button5.BackColor = Color.Red
         ListViewRefreshDateWise(d1)
@@ -209,7 +207,7 @@ l1:
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button6.Text)
-        d1 = i & "/" & IntMonth & "/" & intYear
+        d1 = DateSerial(intYear, IntMonth, i)
         RefreshButton()
         Button6.BackColor = Color.Red
         ListViewRefreshDateWise(d1)
@@ -220,7 +218,7 @@ l1:
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button7.Text)
-        d1 = i & "/" & IntMonth & "/" & intYear
+        d1 = DateSerial(intYear, IntMonth, i)
         RefreshButton()
         Button7.BackColor = Color.Red
         ListViewRefreshDateWise(d1)
@@ -230,7 +228,7 @@ l1:
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button8.Text)
-        d1 = i & "/" & IntMonth & "/" & intYear
+        d1 = DateSerial(intYear, IntMonth, i)
         RefreshButton()
         Button8.BackColor = Color.Red
         ListViewRefreshDateWise(d1)
@@ -240,7 +238,7 @@ l1:
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button9.Text)
-        d1 = i & "/" & IntMonth & "/" & intYear
+        d1 = DateSerial(intYear, IntMonth, i)
         RefreshButton()
         Button9.BackColor = Color.Red
         ListViewRefreshDateWise(d1)
@@ -250,7 +248,7 @@ l1:
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button10.Text)
-        d1 = i & "/" & IntMonth & "/" & intYear
+        d1 = DateSerial(intYear, IntMonth, i)
         RefreshButton()
         Button10.BackColor = Color.Red
         ListViewRefreshDateWise(d1)
@@ -260,7 +258,7 @@ l1:
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button11.Text)
-        d1 = i & "/" & IntMonth & "/" & intYear
+        d1 = DateSerial(intYear, IntMonth, i)
         RefreshButton()
         Button11.BackColor = Color.Red
         ListViewRefreshDateWise(d1)
@@ -270,7 +268,7 @@ l1:
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button12.Text)
-        d1 = i & "/" & IntMonth & "/" & intYear
+        d1 = DateSerial(intYear, IntMonth, i)
         RefreshButton()
         Button12.BackColor = Color.Red
         ListViewRefreshDateWise(d1)
@@ -280,7 +278,7 @@ l1:
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button13.Text)
-        d1 = i & "/" & IntMonth & "/" & intYear
+        d1 = DateSerial(intYear, IntMonth, i)
         RefreshButton()
         Button13.BackColor = Color.Red
         ListViewRefreshDateWise(d1)
@@ -291,7 +289,7 @@ l1:
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button14.Text)
-        d1 = i & "/" & IntMonth & "/" & intYear
+        d1 = DateSerial(intYear, IntMonth, i)
         RefreshButton()
         Button14.BackColor = Color.Red
         ListViewRefreshDateWise(d1)
@@ -302,7 +300,7 @@ l1:
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button15.Text)
-        d1 = i & "/" & IntMonth & "/" & intYear
+        d1 = DateSerial(intYear, IntMonth, i)
         RefreshButton()
         Button15.BackColor = Color.Red
         ListViewRefreshDateWise(d1)
@@ -313,7 +311,7 @@ l1:
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button16.Text)
-        d1 = i & "/" & IntMonth & "/" & intYear
+        d1 = DateSerial(intYear, IntMonth, i)
         RefreshButton()
         Button16.BackColor = Color.Red
         ListViewRefreshDateWise(d1)

@@ -7,8 +7,8 @@ Partial Public Class HTTouristMaster
     ''' <summary>
     ''' The day is taken from the button's caption, and IntMonth, intYear, i and d1 are form fields,
     ''' so the last day picked stays in them. Val returns 0 for a caption with no leading digits.
-    ''' Example: caption "5", month index 2 and year index 3 build the string "5/3/2010" with the
-    ''' day first; CDate then reads that string in the current culture's date order.
+    ''' Example: caption "5", month index 2 and year index 3 give 5 March 2010, whatever the
+    ''' culture.
     ''' </summary>
     Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
         ' Month combo index 0 is January, so index + 1 gives the month number 1 to 12.
@@ -16,7 +16,7 @@ Partial Public Class HTTouristMaster
         ' Year combo index 0 stands for 2007, so index 3 gives 2010.
         intYear = cmbYear.SelectedIndex + 2007
         Me.i = Val(Me.Button17.Text)
-        d1 = CDate(Me.i & "/" & IntMonth & "/" & Me.intYear)
+        d1 = DateSerial(Me.intYear, IntMonth, Me.i)
         ' The red mark is set after RefreshButton, so whatever RefreshButton sets on this button
         ' is replaced and only the picked day stays red.
         Me.RefreshButton()
@@ -28,7 +28,7 @@ Partial Public Class HTTouristMaster
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         Me.i = Val(Me.Button18.Text)
-        d1 = CDate(Me.i & "/" & IntMonth & "/" & Me.intYear)
+        d1 = DateSerial(Me.intYear, IntMonth, Me.i)
         Me.RefreshButton()
         Me.Button18.BackColor = Color.Red
         Me.ListViewRefreshDateWise(d1)
@@ -37,7 +37,7 @@ Partial Public Class HTTouristMaster
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         Me.i = Val(Me.Button19.Text)
-        d1 = CDate(Me.i & "/" & IntMonth & "/" & Me.intYear)
+        d1 = DateSerial(Me.intYear, IntMonth, Me.i)
         Me.RefreshButton()
         Me.Button19.BackColor = Color.Red
         Me.ListViewRefreshDateWise(d1)
@@ -47,7 +47,7 @@ Partial Public Class HTTouristMaster
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         Me.i = Val(Me.Button20.Text)
-        d1 = CDate(Me.i & "/" & IntMonth & "/" & Me.intYear)
+        d1 = DateSerial(Me.intYear, IntMonth, Me.i)
         Me.RefreshButton()
         Me.Button20.BackColor = Color.Red
         Me.ListViewRefreshDateWise(d1)
@@ -56,7 +56,7 @@ Partial Public Class HTTouristMaster
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         Me.i = Val(Me.Button21.Text)
-        d1 = CDate(Me.i & "/" & IntMonth & "/" & Me.intYear)
+        d1 = DateSerial(Me.intYear, IntMonth, Me.i)
         Me.RefreshButton()
         Me.Button21.BackColor = Color.Red
         Me.ListViewRefreshDateWise(d1)
@@ -65,7 +65,7 @@ Partial Public Class HTTouristMaster
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         Me.i = Val(Me.Button22.Text)
-        d1 = CDate(Me.i & "/" & IntMonth & "/" & Me.intYear)
+        d1 = DateSerial(Me.intYear, IntMonth, Me.i)
         Me.RefreshButton()
         Me.Button22.BackColor = Color.Red
         Me.ListViewRefreshDateWise(d1)
@@ -74,7 +74,7 @@ Partial Public Class HTTouristMaster
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         Me.i = Val(Me.Button23.Text)
-        d1 = CDate(Me.i & "/" & IntMonth & "/" & Me.intYear)
+        d1 = DateSerial(Me.intYear, IntMonth, Me.i)
         Me.RefreshButton()
         Me.Button23.BackColor = Color.Red
         Me.ListViewRefreshDateWise(d1)
@@ -84,7 +84,7 @@ Partial Public Class HTTouristMaster
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         Me.i = Val(Me.Button24.Text)
-        d1 = CDate(Me.i & "/" & IntMonth & "/" & Me.intYear)
+        d1 = DateSerial(Me.intYear, IntMonth, Me.i)
         Me.RefreshButton()
         Me.Button24.BackColor = Color.Red
         Me.ListViewRefreshDateWise(d1)
@@ -94,7 +94,7 @@ Partial Public Class HTTouristMaster
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         Me.i = Val(Me.Button27.Text)
-        d1 = CDate(Me.i & "/" & IntMonth & "/" & Me.intYear)
+        d1 = DateSerial(Me.intYear, IntMonth, Me.i)
         Me.RefreshButton()
         Me.Button27.BackColor = Color.Red
         Me.ListViewRefreshDateWise(d1)
@@ -104,7 +104,7 @@ Partial Public Class HTTouristMaster
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         Me.i = Val(Me.Button28.Text)
-        d1 = CDate(Me.i & "/" & IntMonth & "/" & Me.intYear)
+        d1 = DateSerial(Me.intYear, IntMonth, Me.i)
         Me.RefreshButton()
         Me.Button28.BackColor = Color.Red
         Me.ListViewRefreshDateWise(d1)
@@ -114,7 +114,7 @@ Partial Public Class HTTouristMaster
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         Me.i = Val(Me.Button29.Text)
-        d1 = CDate(Me.i & "/" & IntMonth & "/" & Me.intYear)
+        d1 = DateSerial(Me.intYear, IntMonth, Me.i)
         Me.RefreshButton()
         Me.Button29.BackColor = Color.Red
         Me.ListViewRefreshDateWise(d1)
@@ -125,7 +125,7 @@ Partial Public Class HTTouristMaster
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         Me.i = Val(Me.Button30.Text)
-        d1 = CDate(Me.i & "/" & IntMonth & "/" & Me.intYear)
+        d1 = DateSerial(Me.intYear, IntMonth, Me.i)
         Me.RefreshButton()
         Me.Button30.BackColor = Color.Red
         Me.ListViewRefreshDateWise(d1)
@@ -135,7 +135,7 @@ Partial Public Class HTTouristMaster
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         Me.i = Val(Me.Button31.Text)
-        d1 = CDate(Me.i & "/" & IntMonth & "/" & Me.intYear)
+        d1 = DateSerial(Me.intYear, IntMonth, Me.i)
         Me.RefreshButton()
         Me.Button31.BackColor = Color.Red
         Me.ListViewRefreshDateWise(d1)

@@ -444,7 +444,6 @@ Partial Class MDI
         Me.txtUsername.Font = New System.Drawing.Font("Arial Black", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtUsername.Location = New System.Drawing.Point(152, 96)
         Me.txtUsername.Name = "txtUsername"
-        Me.txtUsername.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.txtUsername.Size = New System.Drawing.Size(200, 23)
         Me.txtUsername.TabIndex = 1
         '

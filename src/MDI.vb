@@ -609,11 +609,12 @@ Step1:
                     cn.Close()
                 End If
                 cn.Open()
-                strstor = "select * from UserAcess"
+                strstor = "select * from UserAcess where UserName=@UserName"
                 cmd = New SqlCommand(strstor, cn)
+                cmd.Parameters.AddWithValue("@UserName", txtUsername.Text)
                 dr = cmd.ExecuteReader(CommandBehavior.Default)
                 While dr.Read
-                    If txtUsername.Text = dr(0) And txtPassWord.Text = dr(1) Then
+                    If txtUsername.Text <> "" And txtUsername.Text = dr(0) And txtPassWord.Text = dr(1) Then
                         UserId = dr(2)
                         UserName = txtUsername.Text
                         Password = txtPassWord.Text
@@ -662,7 +663,12 @@ Step1:
         End If
     End Sub
 
+    ''' <summary>
+    ''' F2 opens the Booking screen only while someone is logged in. The item is disabled as well,
+    ''' since a shortcut set to None can stay bound (as under Mono).
+    ''' </summary>
     Public Sub ShortCut(ByVal TF As Boolean)
+        MenuItem41.Enabled = TF
         If TF Then
             MenuItem41.Shortcut = System.Windows.Forms.Shortcut.F2
         Else
@@ -699,8 +705,12 @@ Step1:
         MenuItem37.Visible = False
         MenuItem39.Visible = False
         MenuItem19.Visible = False
+        MenuItem41.Visible = False
+        MenuItem25.Visible = False
+        MenuItem26.Visible = False
+        MenuItem27.Visible = False
         GroupBox1.Visible = True
-        GroupBox2.Visible = True
+        GroupBox2.Visible = False
         Call ShortCut(False)
         UserLogin("LogOut")
         txtPassWord.Focus()

@@ -334,10 +334,9 @@ Module Main
 
             days = DateDiff(DateInterval.Day, d3, d4)
 
-            ' Only the day of the month is compared, so dates a whole month apart count as the
-            ' same day here. Example: 10:00 AM to 10:00 AM the next day gives 1 + 2 = 3, and two
-            ' times on the same morning give 0 + 1 = 1.
-            If Date3.Day = Date4.Day Then
+            ' Example: 10:00 AM to 10:00 AM the next day gives 1 + 2 = 3, and two times on the
+            ' same morning give 0 + 1 = 1.
+            If Date3.Date = Date4.Date Then
                 days = days + 1
             Else
                 days = days + 2
@@ -360,7 +359,7 @@ Module Main
         ElseIf Trim(Mid(Date3, (hr1.Length) - 2, hr1.Length)) = "PM" And _
                     Trim(Mid(Date4, (hr2.Length) - 2, hr2.Length)) = "PM" Then
             days = DateDiff(DateInterval.Day, d3, d4)
-            If Date3.Day = Date4.Day Then
+            If Date3.Date = Date4.Date Then
                 days = days + 1
             Else
                 days = days + 2

@@ -19,6 +19,7 @@ Public Class VfrmRestViewer
     End Sub
 
     Private Sub btnShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShow.Click
+        Dim shown As Object = Me.CrystalReportViewer2.ReportSource
 
         ' UserFormType picks the report: 6 shows the restaurant bill for the number in txtRes, 7
         ' the unfiltered general register, and any other value leaves the viewer as it is.
@@ -37,6 +38,8 @@ Public Class VfrmRestViewer
             Me.CrystalReportViewer2.ReportSource = rep
             Me.CrystalReportViewer2.RefreshReport()
         End If
+        ' The report that was on show before is released once another replaces it.
+        If shown IsNot Nothing AndAlso shown IsNot Me.CrystalReportViewer2.ReportSource Then shown.Dispose()
 
     End Sub
 
@@ -44,15 +47,18 @@ Public Class VfrmRestViewer
 
         If UserFormType = 6 Then
             Dim rep As New rptRestBill
-            rep.RecordSelectionFormula = "{Command.id}=" & Val(txtRes.Text)
+            rep.RecordSelectionFormula = "{Command.BillNo}=" & Val(txtRes.Text)
             rep.SummaryInfo.ReportTitle = ReportTitle
             ' One copy, uncollated, page 1 to page 1 only.
             rep.PrintToPrinter(1, False, 1, 1)
+            rep.Dispose()
 
         ElseIf UserFormType = 7 Then
             Dim rep As New rptGenaralRegistor
             rep.SummaryInfo.ReportTitle = ReportTitle
-            rep.PrintToPrinter(1, False, 1, 1)
+            ' Pages 0 to 0 print every page of the register.
+            rep.PrintToPrinter(1, False, 0, 0)
+            rep.Dispose()
         End If
 
     End Sub

@@ -29,9 +29,9 @@ Public Class frmCostCenterMater
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         ' Only exactly empty text is rejected; spaces are accepted.
         If txtName.Text = "" Then MsgBox(" Blank Value Not Alloud") : txtName.Select() : Exit Sub
-        ListView4.SelectedItems(0).Text = txtName.Text
-        ListView4.SelectedItems(0).SubItems(1).Text = intItemid
-        introwid = ListView4.SelectedItems(0).Index
+        ' introwid is the row Enter opened the editor on, whatever row is selected now.
+        ListView4.Items(introwid).Text = txtName.Text
+        ListView4.Items(introwid).SubItems(1).Text = intItemid
         ' After an add, the edited row was the old placeholder, so a new [Add] row is appended at
         ' introwid + 1.
         If blItemAddEvent = True Then ListItem1 = ListView4.Items.Add("[Add]", 1) : ListView4.Items(introwid + 1).SubItems.Add("")
@@ -74,8 +74,10 @@ Public Class frmCostCenterMater
             ListView4.Items(intcnt).Selected = False
         Next
         cn.Close()
-        ListView4.Items.Clear()
         MsgBox("updated")
+        ' Reloading picks up the ids of newly inserted rows and the [Add] row.
+        str = "SELECT * From CostCenterMAster"
+        Call RefreshListView4(str)
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
@@ -140,6 +142,7 @@ Public Class frmCostCenterMater
         If e.KeyCode = 13 Then
             ' Enter opens the editor. An entry actually named [Add] is treated as the placeholder.
             blItemAddEvent = IIf(ListView4.SelectedItems(0).SubItems(0).Text = "[Add]", True, False)
+            introwid = ListView4.SelectedItems(0).Index
             If blItemAddEvent = True Then
             Else
                 txtName.Text = ListView4.SelectedItems(0).SubItems(0).Text

@@ -25,9 +25,11 @@ Public Class frmCustomerTree
             ' cn1.
             cmd1 = New SqlCommand(Str, cn1)
             cmd1.Parameters.AddWithValue("@room_id", dr("id"))
-            ' Date drops the time, so both bounds are midnight; BETWEEN includes both.
+            ' The range runs from midnight of the first day to the last moment a datetime holds
+            ' on the second day; BETWEEN includes both.
             cmd1.Parameters.AddWithValue("@from_date", Me.DateTimePicker1.Value.Date)
-            cmd1.Parameters.AddWithValue("@to_date", Me.DateTimePicker2.Value.Date)
+            cmd1.Parameters.AddWithValue("@to_date", Me.DateTimePicker2.Value.Date.AddDays(1).AddMilliseconds(-3))
+            If cn1.State = ConnectionState.Open Then cn1.Close()
             cn1.Open()
             dr1 = cmd1.ExecuteReader(CommandBehavior.Default)
             j = 0

@@ -8,12 +8,12 @@ Public Class frmHistry
         End If
         ' Val keeps leading digits only, so "12ab" looks up bill 12.
         CONNECT("Select * from Histry where billNo=" & Val(txtBillNo.Text), "Histry")
+        LV.Items.Clear()
         If DATA.Tables(0).Rows.Count = 0 Then
             MsgBox("Data Not Exist")
             txtBillNo.Focus()
             Exit Sub
         End If
-        LV.Items.Clear()
         Dim i As Integer = 0
         Dim j As Integer
         For i = 0 To DATA.Tables(0).Rows.Count - 1

@@ -16,6 +16,7 @@ Public Class frmReservcationViewer
     ''' </summary>
     Private Sub btnShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShow.Click
         Dim MyReport As ReportDocument
+        Dim shown As Object = Me.CrystalReportViewer2.ReportSource
         If UserFormType = 4 Then
             MyReport = New htReserveDeposite
             ' Val keeps only the leading number, so empty or non-numeric input becomes 0 and raw
@@ -31,6 +32,8 @@ Public Class frmReservcationViewer
             OrderReport.SummaryInfo.ReportTitle = ReportTitle
             Me.CrystalReportViewer2.ReportSource = OrderReport
         End If
+        ' The report that was on show before is released once another replaces it.
+        If shown IsNot Nothing AndAlso shown IsNot Me.CrystalReportViewer2.ReportSource Then shown.Dispose()
 
     End Sub
 
@@ -43,12 +46,14 @@ Public Class frmReservcationViewer
             ' Arguments are copies, collate, start page and end page: one copy of page 1 only,
             ' with no preview.
             MyReport.PrintToPrinter(1, False, 1, 1)
+            MyReport.Dispose()
         ElseIf UserFormType = 5 Then
             Dim OrderReport As ReportDocument
             OrderReport = New rptRoomServiceBiferGation
-            OrderReport.RecordSelectionFormula = "{Command.billno}=" & CStr(Val(Me.txtRes.Text))
+            OrderReport.RecordSelectionFormula = "{Command.bill_no}=" & CStr(Val(Me.txtRes.Text))
             OrderReport.SummaryInfo.ReportTitle = ReportTitle
             OrderReport.PrintToPrinter(1, False, 1, 1)
+            OrderReport.Dispose()
         End If
     End Sub
 

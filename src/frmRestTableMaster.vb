@@ -27,9 +27,9 @@ Public Class frmRestTableMaster
             Exit Sub
         End If
 
-        ListView4.SelectedItems.Item(0).Text = txtName.Text
-        ListView4.SelectedItems.Item(0).SubItems(1).Text = intItemid
-        introwid = ListView4.SelectedItems.Item(0).Index
+        ' introwid is the row Enter opened the editor on, whatever row is selected now.
+        ListView4.Items(introwid).Text = txtName.Text
+        ListView4.Items(introwid).SubItems(1).Text = intItemid
         ' Adding turns the "[Add]" row into a new table with id 0, so a fresh "[Add]" row is
         ' appended to keep one at the end.
         If blItemAddEvent Then
@@ -51,6 +51,7 @@ Public Class frmRestTableMaster
             Try
                 ' The catch covers pressing Enter with no row selected.
                 blItemAddEvent = IIf(ListView4.SelectedItems.Item(0).SubItems(0).Text = "[Add]", True, False)
+                introwid = ListView4.SelectedItems.Item(0).Index
             Catch Err As Exception
                 MsgBox("Record Not Selected")
                 Exit Sub

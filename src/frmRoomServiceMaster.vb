@@ -30,10 +30,10 @@ Public Class frmRoomServiceMaster
         End If
         ' When the placeholder row is edited, it is overwritten in place and keeps id 0, so Save
         ' inserts it.
-        ListView4.SelectedItems(0).Text = Me.txtName.Text
-        ListView4.SelectedItems(0).SubItems(1).Text = Val(txtrate.Text)
-        ListView4.SelectedItems(0).SubItems(2).Text = intItemid
-        introwid = ListView4.SelectedItems(0).Index
+        ' introwid is the row Enter opened the editor on, whatever row is selected now.
+        ListView4.Items(introwid).Text = Me.txtName.Text
+        ListView4.Items(introwid).SubItems(1).Text = Val(txtrate.Text)
+        ListView4.Items(introwid).SubItems(2).Text = intItemid
         ' A new placeholder is appended so that "[Add]" always stays the last row.
         If blItemAddEvent Then
             ListItem1 = ListView4.Items.Add("[Add]", 1)
@@ -51,6 +51,7 @@ Public Class frmRoomServiceMaster
     Private Sub ListView4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListView4.KeyDown
         If e.KeyCode = Keys.Enter Then
             blItemAddEvent = IIf(ListView4.SelectedItems(0).SubItems(0).Text = "[Add]", True, False)
+            introwid = ListView4.SelectedItems(0).Index
             If blItemAddEvent Then
                 intItemid = 0
             Else
@@ -134,11 +135,10 @@ Public Class frmRoomServiceMaster
             ListView4.Items(intcnt).Selected = False
         Next
         cn.Close()
-        ' Ids of newly inserted rows are not read back, so the list is cleared and must be
-        ' reloaded with the cost centre Ok button.
-        ListView4.Items.Clear()
-
         MsgBox("updated")
+        ' Reloading picks up the ids of newly inserted rows and the [Add] row.
+        str = "SELECT * From RoomService where CostcenterId=" & cmbCostCenter.SelectedValue
+        RefreshListView4(str)
 
     End Sub
 

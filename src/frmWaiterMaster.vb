@@ -25,14 +25,14 @@ Public Class frmWaiterMaster
             Exit Sub
         End If
 
-        ListView4.SelectedItems.Item(0).Text = txtName.Text
-        ListView4.SelectedItems.Item(0).SubItems(1).Text = txtAdd1.Text
-        ListView4.SelectedItems.Item(0).SubItems(2).Text = txtPhone.Text
-        ListView4.SelectedItems.Item(0).SubItems(3).Text = txtMobile.Text
-        ListView4.SelectedItems.Item(0).SubItems(4).Text = txtCity.Text
-        ListView4.SelectedItems.Item(0).SubItems(5).Text = Val(txtSalary.Text)
-        ListView4.SelectedItems.Item(0).SubItems(6).Text = intItemid
-        introwid = ListView4.SelectedItems.Item(0).Index
+        ' introwid is the row Enter opened the editor on, whatever row is selected now.
+        ListView4.Items(introwid).Text = txtName.Text
+        ListView4.Items(introwid).SubItems(1).Text = txtAdd1.Text
+        ListView4.Items(introwid).SubItems(2).Text = txtPhone.Text
+        ListView4.Items(introwid).SubItems(3).Text = txtMobile.Text
+        ListView4.Items(introwid).SubItems(4).Text = txtCity.Text
+        ListView4.Items(introwid).SubItems(5).Text = Val(txtSalary.Text)
+        ListView4.Items(introwid).SubItems(6).Text = intItemid
         ' Adding turns the "[Add]" row into a new waiter with id 0, so a fresh "[Add]" row is
         ' appended to keep one at the end.
         If blItemAddEvent Then
@@ -61,6 +61,7 @@ Public Class frmWaiterMaster
             Try
                 ' The catch covers pressing Enter with no row selected.
                 blItemAddEvent = IIf(ListView4.SelectedItems.Item(0).SubItems(0).Text = "[Add]", True, False)
+                introwid = ListView4.SelectedItems.Item(0).Index
             Catch Err As Exception
                 MsgBox("Record Not Selected")
                 Exit Sub

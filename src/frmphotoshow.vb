@@ -13,16 +13,22 @@ Public Class frmPhotoShow
         dr2 = cmd2.ExecuteReader()
         While dr2.Read()
             Label1.Text = dr2.Item(2)
-            ' Photo and signature hold file paths; "0" means none, leaving the box's previous
-            ' image.
+            ' Photo and signature hold file paths; "0" means none, which empties the box. The
+            ' images shown before are released once replaced.
+            Dim photo As Image = picPhoto.Image
+            Dim sing As Image = picSing.Image
             If dr2.Item(0) = "0" Then
+                picPhoto.Image = Nothing
             Else
                 picPhoto.Image = Image.FromFile(dr2.Item(0))
             End If
             If dr2.Item(1) = "0" Then
+                picSing.Image = Nothing
             Else
                 picSing.Image = Image.FromFile(dr2.Item(1))
             End If
+            If photo IsNot Nothing Then photo.Dispose()
+            If sing IsNot Nothing Then sing.Dispose()
         End While
 
         Call cn.Close()

@@ -53,12 +53,17 @@ Public Class htFrmDepositeViewer
     End Function
 
     Private Sub btnShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShow.Click
+        ' The report that was on show before is released once this one replaces it.
+        Dim shown As Object = CrystalReportViewer1.ReportSource
         CrystalReportViewer1.ReportSource = DepositeReport()
+        If shown IsNot Nothing Then shown.Dispose()
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         ' One copy, uncollated, pages 1 to 1, so only the first page prints.
-        DepositeReport().PrintToPrinter(1, False, 1, 1)
+        Dim printed = DepositeReport()
+        printed.PrintToPrinter(1, False, 1, 1)
+        printed.Dispose()
     End Sub
 
     Private Sub htFrmDepositeViewer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -25,10 +25,10 @@ Public Class htrptview
         Dim f1 As String
         Dim t1 As String
         ' sp1 and sp2 stretch the two dates to whole days. For 01/03 to 05/03 the range runs from
-        ' midnight on the 1st to 11:59 PM on the 5th.
+        ' midnight on the 1st to 11:59:59.997 PM on the 5th, the last moment a datetime holds.
         Dim sp1 As String = " 12:00:00:00 AM"
         Dim strsql As String
-        Dim sp2 As String = " 11:59:00:00 PM"
+        Dim sp2 As String = " 11:59:59:997 PM"
         cc = Nothing
 
         If rptstate = 1 Then
@@ -102,7 +102,10 @@ Public Class htrptview
         ' to the first table of DATA only.
         cc.SummaryInfo.ReportTitle = ReportTitle
         cc.SetDataSource(DATA.Tables(0))
+        ' The report that was on show before is released once this one replaces it.
+        Dim shown As Object = CrystalReportViewer1.ReportSource
         CrystalReportViewer1.ReportSource = cc
+        If shown IsNot Nothing Then shown.Dispose()
 
     End Sub
 

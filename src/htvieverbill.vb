@@ -72,7 +72,10 @@ Public Class htvieverbill
         ' Val keeps only the leading number, so "12a" filters on 12 and empty text on 0.
         firstXr.RecordSelectionFormula = "{Command.bill_no}=" & Val(txtBillNo.Text)
         firstXr.SummaryInfo.ReportTitle = ReportTitle
+        ' The report that was on show before is released once this one replaces it.
+        Dim shown As Object = CrystalReportViewer1.ReportSource
 		CrystalReportViewer1.ReportSource = firstXr
+        If shown IsNot Nothing Then shown.Dispose()
 	End Sub
 
 	Private Sub htvieverbill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -91,13 +94,14 @@ Public Class htvieverbill
         Dim firstXr As CrystalDecisions.CrystalReports.Engine.ReportDocument
 
         firstXr = New htbillReport
-        firstXr.RecordSelectionFormula = "{Command.bill_no}=" & txtBillNo.Text
+        firstXr.RecordSelectionFormula = "{Command.bill_no}=" & Val(txtBillNo.Text)
 
         firstXr.SummaryInfo.ReportTitle = ReportTitle
 
 
         ' One copy, uncollated, pages 1 to 1, so only the first page prints.
         firstXr.PrintToPrinter(1, False, 1, 1)
+        firstXr.Dispose()
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

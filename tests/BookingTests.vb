@@ -57,6 +57,17 @@ Public Class BookingTests
         Assert.Equal("1", f.TextBox15.Text)
         f.btnBill.PerformClick()
         Assert.Equal("1", Application.OpenForms.OfType(Of htvieverbill)().Last().txtBillNo.Text)
+        ' The next room picked gets the next bill number.
+        CheckIn(f, "102")
+        Assert.Equal({2, 2}, Ui.Rows("select bill_no,room_id from billing_head where id=2").Rows(0).ItemArray)
+    End Sub
+
+    <Fact>
+    Public Sub ARoomRenamedWhileTheBoardIsOpenIsOfferedForBooking()
+        Dim f = Open()
+        Ui.Rows("update room_mast set Roomname='104' where Roomname='103'")
+        Pick(f, "103")
+        Assert.True(f.btnBookRoom.Enabled)
     End Sub
 
     <Fact>
@@ -72,6 +83,10 @@ Public Class BookingTests
         Dim receipt = Application.OpenForms.OfType(Of htFrmDepositeViewer)().Last()
         receipt.btnShow.PerformClick()
         Assert.Contains("Selection: {Command.bill_no}=1 and {Command.id}=1", receipt.CrystalReportViewer1.Text)
+        ' An amount written "200/-" adds 200 to the guest's deposit as well.
+        Ui.Reply("200/-")
+        f.bntDeposit.PerformClick()
+        Assert.Equal(700, Ui.Rows("select Deposite from tourist_mast").Rows(0)(0))
     End Sub
 
     <Fact>
@@ -130,6 +145,17 @@ Public Class BookingTests
     End Sub
 
     <Fact>
+    Public Sub CheckOutDatedBeforeTheCheckInIsRefused()
+        Dim f = Open()
+        CheckIn(f, "101")
+        f.DateTimePicker3.Value = Today.AddDays(-1).AddHours(11)
+        f.btnCheckOut.PerformClick()
+        Assert.Contains("Check Out Not Possible(Invalid Date)", Ui.Seen)
+        Assert.Equal(0, Ui.Rows("select * from billing_detail").Rows.Count)
+        Assert.Equal(#11/11/1999#, Ui.Rows("select check_out_date from billing_head").Rows(0)(0))
+    End Sub
+
+    <Fact>
     Public Sub CheckOutOfAllRoomsClosesEveryRoomOfTheGuest()
         Dim f = Open()
         CheckIn(f, "101")
@@ -150,6 +176,20 @@ Public Class BookingTests
         Assert.Equal(2, Ui.Rows("select room_id from billing_head").Rows(0)(0))
         Assert.Equal({0, 1}, Ui.Rows("select vaccant from room_mast where Roomname in ('101','102') order by Roomname").Rows.Cast(Of DataRow)().Select(Function(r) r(0)).ToArray())
         Assert.Equal({1, "Room Name", "101", "102"}, Ui.Rows("select BillNo,Disc,OldDisc,NewDisc from Histry").Rows(0).ItemArray)
+    End Sub
+
+    <Fact>
+    Public Sub RoomChangeMovesNoRoomWhenTheBillIsNotInIt()
+        Dim f = Open()
+        CheckIn(f, "101")
+        ' Allotting 102 leaves 102's bill on the screen of room 101.
+        Ui.Reply("102")
+        f.btnallote_same.PerformClick()
+        Ui.Reply("103")
+        f.btnRoomChange.PerformClick()
+        Assert.Equal({1, 2}, Ui.Rows("select room_id from billing_head order by id").Rows.Cast(Of DataRow)().Select(Function(r) r(0)).ToArray())
+        Assert.Equal({1, 1, 0}, Ui.Rows("select vaccant from room_mast order by Roomname").Rows.Cast(Of DataRow)().Select(Function(r) r(0)).ToArray())
+        Assert.Equal(0, Ui.Rows("select * from Histry").Rows.Count)
     End Sub
 
     <Fact>
@@ -206,6 +246,11 @@ Public Class BookingTests
     <Fact>
     Public Sub AllotAnotherRoomToTheSameParty()
         Dim f = Open()
+        ' With no guest on the screen there is no party to allot a room to.
+        Pick(f, "103")
+        Ui.Reply("102")
+        f.btnallote_same.PerformClick()
+        Assert.Contains(" Please Try Again", Ui.Seen)
         CheckIn(f, "101")
         Ui.Reply("102")
         f.btnallote_same.PerformClick()
@@ -228,6 +273,10 @@ Public Class BookingTests
         Assert.Equal(0, icons("102"))
         ' Free or reserved, subitem 9 holds the room id that a double-click reads.
         Assert.Equal({"1", "2", "3"}, f.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(9).Text).OrderBy(Function(s) s).ToArray())
+        ' A machine that writes dates month first picks the same day.
+        f.ListView1.Items.Clear()
+        Ui.MonthFirst(AddressOf f.Button15.PerformClick)
+        Assert.Equal(0, f.ListView1.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "102").ImageIndex)
     End Sub
 
     <Fact>

@@ -69,6 +69,7 @@ Public Class MasterTests
         Dim f As New HTRoomMaster
         f.Show()
         Assert.Contains("Room Not Exist", Ui.Seen)
+        Assert.True(f.GroupBox1.DisplayRectangle.Contains(f.CheckBox5.Bounds))
         For Each room In {"101", "102"}
             f.Button11.PerformClick()
             f.txtRoomName.Text = room
@@ -106,6 +107,18 @@ Public Class MasterTests
         Assert.Contains("Room Deleted Sucessfuly", Ui.Seen)
         Assert.Equal("101", Ui.Rows("select Roomname from room_mast").Rows.Cast(Of DataRow)().Single()(0))
         Assert.Equal("101", f.txtRoomName.Text)
+        ' Room 103 (id 3) is second in the list: PREVIOUS from it goes to the first, 101.
+        Ui.Rows("insert into room_mast values('103','1',1000,2,0,0,0,0,0,0," & DeptId & ")")
+        Ui.Reply("103")
+        f.Button5.PerformClick()
+        f.Button8.PerformClick()
+        Assert.Equal("101", f.txtRoomName.Text)
+        ' Of two rooms named 101, only the one shown is deleted.
+        Ui.Rows("insert into room_mast values('101','2',1000,2,0,0,0,0,0,0," & DeptId & ")")
+        f.Button9.PerformClick()
+        Ui.Reply(MsgBoxResult.Yes)
+        f.Button3.PerformClick()
+        Assert.Equal({1}, Ui.Rows("select id from room_mast where Roomname='101'").Rows.Cast(Of DataRow)().Select(Function(r) r(0)).ToArray())
         f.Close()
     End Sub
 
@@ -121,6 +134,8 @@ Public Class MasterTests
         Next
         f.btnsave.PerformClick()
         Assert.Equal({"Bar", "Kitchen"}, Ui.Rows("select Name from CostCenterMaster order by Id").Rows.Cast(Of DataRow)().Select(Function(r) r(0)).ToArray())
+        ' The saved list is shown again with the new ids, ready for the next entry.
+        Assert.Equal({"1", "2", ""}, Texts(f.ListView4, 1))
         f.Close()
         f = New frmCostCenterMater
         f.Show()
@@ -178,6 +193,7 @@ Public Class MasterTests
         f.btnOk.PerformClick()
         f.btnsave.PerformClick()
         Assert.Equal({"Tea", 20.0, 2, 4}, Ui.Rows("select Name,Rate,CostCenterId,ServiceHeadId from RoomService").Rows(0).ItemArray)
+        Assert.Equal({"Tea", "20", "1"}, Cells(f.ListView4.Items(0)))
         f.Close()
         f = open()
         Assert.Equal({"Tea", "20", "1"}, Cells(f.ListView4.Items(0)))
@@ -216,7 +232,9 @@ Public Class MasterTests
         Next
         f.btnsave.PerformClick()
         Assert.Equal({"T1", "T2", "[Add]"}, Texts(f.ListView4, 0))
+        ' A click on another row while the editor is open does not move the edit there.
         Enter(f.ListView4, 1)
+        f.ListView4.Items(0).Selected = True
         f.txtName.Text = "Garden"
         f.btnOk.PerformClick()
         f.btnsave.PerformClick()
@@ -286,6 +304,10 @@ Public Class MasterTests
         f.DateTimePicker1.Value = New Date(2023, 1, 1)
         f.btnShow.PerformClick()
         Assert.Equal({"Data Not Exist"}, Shown())
+        ' A machine that writes dates month first gets the same rows.
+        f.DateTimePicker1.Value = New Date(2024, 1, 31)
+        Ui.MonthFirst(AddressOf f.btnShow.PerformClick)
+        Assert.Equal({"2"}, Texts(f.LV, 0))
         f.Close()
     End Sub
 
@@ -324,6 +346,12 @@ Public Class MasterTests
         Assert.Equal("Anil", f.Label1.Text)
         Assert.Equal(4, f.picPhoto.Image.Width)
         Assert.Null(f.picSing.Image)
+        ' A guest without a photo shows none, not the one before.
+        Ui.Rows("insert into tourist_mast(name,photo,Sing,Status) values('Ravi','0','0',0)")
+        f.txtCustomerNo.Text = "2"
+        f.btnShow.PerformClick()
+        Assert.Equal("Ravi", f.Label1.Text)
+        Assert.Null(f.picPhoto.Image)
         f.Close()
         IO.File.Delete(png)
     End Sub

@@ -80,8 +80,12 @@ Public Class ReportTests
         f.txtBillNo.Text = "2"
         Ui.Raise(f.txtBillNo, "KeyDown", New KeyEventArgs(Keys.Enter))
         Dim shown = f.txtDeposite.Text & vbLf & f.CrystalReportViewer1.Text
+        ' Print with the box left empty filters on bill 0, as Show does.
+        f.txtBillNo.Text = ""
+        Dim printed = Ui.Printed(AddressOf f.btnPrint.PerformClick)
         f.Close()
         Assert.Equal("500" & vbLf & "htbillReport.rpt" & vbLf & "Title: Hotel India Ltd." & vbLf & "Selection: {Command.bill_no}=2" & vbLf, shown)
+        Assert.EndsWith("{Command.bill_no}=0", printed.TrimEnd())
     End Sub
 
     ' Other Report > RoomService Byfiregation (type 5) for bill 1, and General Register (type 7).
@@ -93,6 +97,7 @@ Public Class ReportTests
         service.txtRes.Text = "1"
         service.btnShow.PerformClick()
         Dim shown = service.CrystalReportViewer2.Text
+        Assert.EndsWith("{Command.bill_no}=1", Ui.Printed(AddressOf service.btnPrint.PerformClick).TrimEnd())
         service.Close()
         window.MenuItem28.PerformClick()
         Dim register = Application.OpenForms.OfType(Of VfrmRestViewer)().Last()

@@ -147,6 +147,7 @@ Public Class ScreenTests
         Assert.Equal("1", viewer.txtRes.Text)
         viewer.btnShow.PerformClick()
         Assert.Contains("Selection: {Command.BillNo}=1", viewer.CrystalReportViewer2.Text)
+        Assert.EndsWith("{Command.BillNo}=1", Ui.Printed(AddressOf viewer.btnPrint.PerformClick).TrimEnd())
         viewer.Close()
         rest.Close()
     End Sub

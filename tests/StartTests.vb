@@ -52,6 +52,13 @@ Public Class StartTests
         window.btnOk.PerformClick()
         Assert.Contains(" Invalid UserNmae OR PassWord", Ui.Seen)
         Assert.False(window.MenuItem41.Visible)
+        ' The seeded row with an empty name and password opens nothing either.
+        Ui.Seen.Clear()
+        window.txtUsername.Text = ""
+        window.txtPassWord.Text = ""
+        window.btnOk.PerformClick()
+        Assert.Equal({" Invalid UserNmae OR PassWord"}, Ui.Seen)
+        Assert.False(window.MenuItem36.Visible)
     End Sub
 
     <Fact>
@@ -78,7 +85,12 @@ Public Class StartTests
         Dim window = Ui.LogIn()
         window.MenuItem14.PerformClick()
         Assert.True(window.GroupBox1.Visible)
+        ' The database setup panel does not stay open to whoever comes next, nor does F2 (the
+        ' Booking shortcut) open the Booking screen.
+        Assert.False(window.GroupBox2.Visible)
         Assert.False(window.MenuItem41.Visible)
+        GetType(Form).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(window, New Object() {New Message, Keys.F2})
+        Assert.Empty(window.MdiChildren)
         Assert.Equal(1, Ui.Rows("select Status from UserLogin").Rows(0)(0))
         window.MenuItem13.PerformClick()
         Assert.False(window.Visible)

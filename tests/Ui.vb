@@ -8,6 +8,8 @@
 '   Ui.Seen               the texts of every MsgBox and InputBox prompt shown since the last LogIn.
 '   Ui.Raise(c, "DoubleClick"[, e])  raises a control's event, as a user's click or key would.
 '   Ui.Rows(sql)          the rows of a query on the test's database.
+'   Ui.Printed(steps)     what the steps printed (the report stand-in's PrintToPrinter writes a line).
+'   Ui.MonthFirst(steps)  runs the steps under a month-first culture (en-US), as on a machine set so.
 Imports System.Data.SqlClient
 Imports System.Diagnostics
 Imports System.Reflection
@@ -70,6 +72,28 @@ Public Module Ui
         End Using
         Return table
     End Function
+
+    Public Function Printed(ByVal steps As Action) As String
+        Dim original = Console.Out
+        Dim text As New IO.StringWriter
+        Console.SetOut(text)
+        Try
+            steps()
+        Finally
+            Console.SetOut(original)
+        End Try
+        Return text.ToString()
+    End Function
+
+    Public Sub MonthFirst(ByVal steps As Action)
+        Dim original = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            steps()
+        Finally
+            Thread.CurrentThread.CurrentCulture = original
+        End Try
+    End Sub
 
     Private Sub StartServer()
         If server IsNot Nothing Then Exit Sub
