@@ -1,10 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Imports System.Data.SqlClient
-
 Partial Public Class HTTouristMaster
-    Inherits System.Windows.Forms.Form
 
 #Region "LoadTouristMaster"
     Private Sub HTTouristMaster_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

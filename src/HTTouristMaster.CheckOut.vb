@@ -1,5 +1,4 @@
 Partial Public Class HTTouristMaster
-    Inherits System.Windows.Forms.Form
 
     Private Sub btnMCheckOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMCheckOut.Click
         ' Comparing only the Date parts lets today's date pass while any earlier day aborts.

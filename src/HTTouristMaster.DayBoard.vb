@@ -1,15 +1,8 @@
 Option Explicit On
 
 Imports System.Data.SqlClient
-Imports System.Data.OleDb
-
-Imports System.Drawing.Text
-Imports System.Drawing.Drawing2D
-Imports System.Drawing.Printing
-Imports CrystalDecisions.CrystalReports.Engine
 
 Partial Public Class HTTouristMaster
-    Inherits System.Windows.Forms.Form
 
     Private Sub ListViewRefreshDateWise(ByVal d1 As Date)
         Dim i, j As Integer

@@ -1,8 +1,5 @@
 Imports System.Data.SqlClient
-Imports Microsoft.VisualBasic
-Imports System.Math
 Partial Public Class HTTouristMaster
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' The day is taken from the button's caption, and IntMonth, intYear, i and d1 are form fields,

@@ -1,7 +1,4 @@
-Imports CrystalDecisions.CrystalReports.Engine
-Imports System.Data.OleDb
 Partial Public Class HTTouristMaster
-    Inherits System.Windows.Forms.Form
 
 #Region "Guest fields"
     ''' <summary>
@@ -427,7 +424,7 @@ Partial Public Class HTTouristMaster
         If e.KeyCode = Keys.Enter Then ListView5.Select()
     End Sub
 
-    ' Red while the pointer is over the button, gray after, as the pairs in HTTouristMaster.8.vb.
+    ' Red while the pointer is over the button, gray after, as the pairs in HTTouristMaster.DayButtons.vb.
     Private Sub Button_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEdit.MouseLeave, btnReceiptR.MouseLeave, btnRoomService.MouseLeave, btnSave.MouseLeave
         sender.BackColor = Color.Gray
     End Sub

@@ -1,5 +1,4 @@
 Partial Class HTTouristMaster
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents btnMDeposite As System.Windows.Forms.Button
     Friend WithEvents btnMCheckOut As System.Windows.Forms.Button

@@ -1,17 +1,6 @@
 Imports System.Data.SqlClient
-Imports System.text
 
 Partial Public Class HTTouristMaster
-    Inherits System.Windows.Forms.Form
-
-#Region " Include -dashboard.vb "
-
-
-#End Region
-
-#Region " HTMain-registration.vb "
-
-#End Region
 
     Private Function rent_gen(ByVal bool As Boolean) As Boolean
 

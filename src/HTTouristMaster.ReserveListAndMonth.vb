@@ -1,6 +1,5 @@
 Imports System.Data.SqlClient
 Partial Public Class HTTouristMaster
-    Inherits System.Windows.Forms.Form
 
     Private Sub reslist_refresh(ByVal room_id As Integer, ByVal room_name As String)
         Dim cmd As New SqlCommand("select Id,room_id,start_date,end_date,party_name,address,city,phone,Amount,CheckNo,NoDay,Male,Female,Child from reserve where room_id = '" & room_id & "' and dept_id = '" & DeptId & "' ", cn)

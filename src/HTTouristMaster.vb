@@ -1,9 +1,6 @@
 Imports System.Data.SqlClient
-Imports CrystalDecisions.Shared
-Imports CrystalDecisions.CrystalReports.Engine
 
 Partial Public Class HTTouristMaster
-    Inherits System.Windows.Forms.Form
 
     'General Component ......
 

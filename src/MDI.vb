@@ -1,4 +1,3 @@
-Imports Hotel_Management.Main
 Imports System.Data.SqlClient
 Public Class MDI
     Dim dr As SqlDataReader

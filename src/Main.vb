@@ -1,5 +1,3 @@
-Imports System.IO
-
 Module Main
     Public frmobj As Object
     Public room_id As String

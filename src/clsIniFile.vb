@@ -1,9 +1,7 @@
 Option Strict On
 Option Explicit On
 
-Imports System.Windows.Forms
 Imports System.Xml
-Imports System.IO
 
 
 ''' <summary>

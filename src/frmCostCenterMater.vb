@@ -1,9 +1,5 @@
 Option Strict Off
 Option Explicit On
-Imports System
-Imports System.Data
-Imports System.Data.SqlClient
-Imports System.Windows.Forms
 Public Class frmCostCenterMater
     Inherits System.Windows.Forms.Form
     Dim dr As SqlClient.SqlDataReader

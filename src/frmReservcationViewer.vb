@@ -1,7 +1,4 @@
 Imports CrystalDecisions.CrystalReports.Engine
-Imports CrystalDecisions.ReportSource
-Imports CrystalDecisions.Shared
-
 
 Public Class frmReservcationViewer
 

@@ -1,5 +1,3 @@
-Imports System.Data
-Imports System.Data.Sql
 Imports System.Data.SqlClient
 Public Class frmRoomStatus
     Inherits System.Windows.Forms.Form

@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-Imports Hotel_Management.Main
 Public Class frmPhotoShow
     Private cmd2 As New SqlClient.SqlCommand
     Private dr2 As SqlClient.SqlDataReader

@@ -1,5 +1,3 @@
-Imports CrystalDecisions.Shared
-Imports CrystalDecisions.CrystalReports.Engine
 Public Class htrptview
 #Region " Windows Form Designer generated code "
 
