@@ -250,7 +250,7 @@ Partial Public Class HTTouristMaster
 
 #Region "BOOK Id "
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBookRoom.Click
+    Private Sub btnBookRoom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBookRoom.Click
         If txtBillNo.Text = "" Then
             MsgBox("Enter Bill No", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Alert")
         Else

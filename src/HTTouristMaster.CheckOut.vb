@@ -151,7 +151,7 @@ Partial Public Class HTTouristMaster
 
         End If
     End Sub
-    Private Sub btnExtraBed_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExtraBed.Click
+    Private Sub btnExtraBed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExtraBed.Click
         Dim rent, net_rent, pre_rent, rcn As Double
         Dim str As String
         Dim d As Decimal = 0
@@ -210,7 +210,7 @@ Partial Public Class HTTouristMaster
         End If
         cn.Open()
         ' The String-to-Double conversion here throws InvalidCastException on non-numeric input,
-        ' unlike the Val call in btnExtraBed_Click_1.
+        ' unlike the Val call in btnExtraBed_Click.
         net_rent = str - pre_rent
         cmd = New SqlClient.SqlCommand("insert into billing_detail values(@tourist_id,'" & 4 & "','" & DateTimePicker1.Value & "',@amount,'" & pre_rent & "','" & net_rent & "','" & UserId & "','" & DeptId & "')", cn)
         cmd.Parameters.AddWithValue("@tourist_id", TextBox15.Text)

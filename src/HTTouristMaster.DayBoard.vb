@@ -150,7 +150,7 @@ l1:
         Button31.BackColor = Color.Gray
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' SelectedIndex is zero-based, so index 0 gives month 1; with nothing selected it gives
         ' month 0, which is not a valid month.
         IntMonth = cmbMonth.SelectedIndex + 1
@@ -237,7 +237,7 @@ l1:
         ListViewRefreshDateWise(d1)
     End Sub
 
-    Private Sub Button10_Click1(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button10.Click
+    Private Sub Button10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button10.Click
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button10.Text)
@@ -247,7 +247,7 @@ l1:
         ListViewRefreshDateWise(d1)
     End Sub
 
-    Private Sub Button11_Click1(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button11.Click
+    Private Sub Button11_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button11.Click
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button11.Text)
@@ -257,7 +257,7 @@ l1:
         ListViewRefreshDateWise(d1)
     End Sub
 
-    Private Sub Button12_Click1(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button12.Click
+    Private Sub Button12_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button12.Click
         IntMonth = cmbMonth.SelectedIndex + 1
         intYear = cmbYear.SelectedIndex + 2007
         i = Val(Button12.Text)

@@ -428,7 +428,7 @@ Partial Public Class HTTouristMaster
     ''' This handler runs on btnIconInfo clicks despite its name. It lays GroupBox6 over ListView1
     ''' at the same top-left corner.
     ''' </summary>
-    Private Sub Button32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIconInfo.Click
+    Private Sub btnIconInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIconInfo.Click
         GroupBox6.Top = ListView1.Top
         GroupBox6.Left = ListView1.Left
         GroupBox6.BringToFront()

@@ -317,7 +317,7 @@ Partial Public Class HTTouristMaster
 
     End Sub
 
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReserv.Click
+    Private Sub btnReserv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReserv.Click
         Dim room_idd As Integer
         Dim rstart, rend As Date
         Dim cou As Integer
@@ -428,7 +428,7 @@ Partial Public Class HTTouristMaster
 
     End Sub
 
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancelReserve.Click
+    Private Sub btnCancelReserve_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancelReserve.Click
         Dim ConTypeId As Integer
         Dim str As String
         str = InputBox("Enter Reservation Id to cancel Reservation")

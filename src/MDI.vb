@@ -37,7 +37,7 @@ Public Class MDI
 
     Private Sub txtPassWord_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPassWord.KeyDown
         If e.KeyCode = Keys.Enter Then
-            Call btnOk_Click_1(0, System.EventArgs.Empty)
+            Call btnOk_Click(0, System.EventArgs.Empty)
         End If
     End Sub
 
@@ -556,7 +556,7 @@ Public Class MDI
         frm.Show()
     End Sub
 
-    Private Sub btnOk_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOk.Click
+    Private Sub btnOk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOk.Click
         Check_DataBase_Connection()
         If txtUsername.Text = "data" And txtPassWord.Text = "data" Then
             GroupBox1.Visible = False

@@ -20,7 +20,7 @@ Public Class frmRestTableMaster
     Dim blItemAddEvent As Boolean
     Dim ListItem1 As ListViewItem
     Dim str As String
-    Private Sub btnOk_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
+    Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         If txtName.Text = "" Then
             MsgBox(" Blank Value Not Alloud")
             txtName.Select()

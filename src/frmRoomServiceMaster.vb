@@ -21,7 +21,7 @@ Public Class frmRoomServiceMaster
         'Add any initialization after the InitializeComponent() call
     End Sub
 
-    Private Sub btnOk_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
+    Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
 
         If txtName.Text = "" Then
             MsgBox(" Blank Value Not Alloud")
