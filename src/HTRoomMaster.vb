@@ -73,8 +73,6 @@ Public Class HTRoomMaster
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim ds As New DataSet
-        Dim dr As SqlDataReader
         Dim Rent As Double = Val(txtRent.Text)
         Dim bed As Double = Val(txtBed.Text)
         ' Insert writes -1 for a ticked box, while Button12_Click writes 1. The loaders pass
@@ -121,8 +119,6 @@ Public Class HTRoomMaster
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim ds As New DataSet
-        Dim dr As SqlDataReader
         Dim x As Integer
         x = MsgBox("Sure To Delete Room ?", MsgBoxStyle.YesNo)
         ' Matches on the id of the shown row, so another room of the same name stays. The

@@ -152,9 +152,8 @@ Partial Public Class HTTouristMaster
         End If
     End Sub
     Private Sub btnExtraBed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExtraBed.Click
-        Dim rent, net_rent, pre_rent, rcn As Double
+        Dim net_rent, pre_rent, rcn As Double
         Dim str As String
-        Dim d As Decimal = 0
         rcn = 0
         pre_rent = 0
         net_rent = 0
@@ -197,9 +196,8 @@ Partial Public Class HTTouristMaster
     End Sub
 
     Private Sub btnBhet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim rent, net_rent, pre_rent As Double
+        Dim net_rent, pre_rent As Double
         Dim str As String = ""
-        Dim d As Decimal = 0
         pre_rent = 0
         net_rent = 0
         str = InputBox("ENTER BHET", "HOLIDAY HOME", 50)
@@ -232,9 +230,8 @@ Partial Public Class HTTouristMaster
     End Sub
 
     Private Sub btnExtraCharge_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExtraCharge.Click
-        Dim rent, net_rent, pre_rent, rcn As Double
+        Dim net_rent, pre_rent As Double
         Dim str As String
-        Dim d As Decimal = 0
         str = InputBox("ENTER VALUE FOR EXTRA CHARGE", "HOLIDAY HOME", 50)
         If str = "" Then Exit Sub
 

@@ -5,11 +5,6 @@ Imports System.Data.SqlClient
 Partial Public Class HTTouristMaster
 
     Private Sub ListViewRefreshDateWise(ByVal d1 As Date)
-        Dim i, j As Integer
-        Dim d As Date = Now.Date
-        Dim num As Integer
-        Dim tim As String = DateTimePicker2.Value.ToLongTimeString
-        Dim d3 As Date = d1
         ' Calling Open on a connection that is already open throws, so any connection left open by
         ' an earlier call is closed first.
         If cn.State = ConnectionState.Open Then cn.Close()

@@ -179,7 +179,6 @@ Partial Public Class HTTouristMaster
 
     Private Sub ListView3_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView3.DoubleClick
         Dim id As Integer
-        Dim RI, CI As Integer
         ' Both failures land here: an empty selection has no Item(0), and a first-column text that
         ' is not a whole number cannot become an Integer.
         Try

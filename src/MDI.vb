@@ -573,7 +573,6 @@ Public Class MDI
                     ReportMobile = Trim(DATA.Tables(0).Rows(0).Item("Mobile"))
                     CompanyName1 = Trim(DATA.Tables(0).Rows(0).Item("Companyname"))
                 End If
-                Me.Text = ""
                 Me.Text = "Hotel Management Software"
                 Me.Text = Me.Text & " ( " & CompanyName1 & " )"
 

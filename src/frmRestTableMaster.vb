@@ -112,10 +112,7 @@ Public Class frmRestTableMaster
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsave.Click
-        Dim intCnt1 As Integer
         Dim strTableName As String
-        Dim strItemRate As Single
-        Dim intTableid As Integer
 
         If ListView4.Items.Count < 1 Then
             Exit Sub

@@ -30,8 +30,6 @@ Public Class htrptview
         cc = Nothing
 
         If rptstate = 1 Then
-            f1 = DateTimePicker1.Value.Date
-            t1 = DateTimePicker2.Value.Date
             ' The date text is quoted straight into the SQL, so DateFormatStore must give a form
             ' the database reads as a date.
             f1 = Format(DateTimePicker1.Value.Date, DateFormatStore) + sp1
