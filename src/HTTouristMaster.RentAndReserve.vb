@@ -364,7 +364,7 @@ Partial Public Class HTTouristMaster
 
             End If
 
-            If MsgBox(" Are You Sure To Reserve Room On This Dare :- " & Format(Me.DateTimePicker4.Value.Date, "dd/MM/yyyy") & "  To  " & Format(Me.DateTimePicker5.Value.Date, "dd/MM/yyyy"), MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then
+            If MsgBox(" Are You Sure To Reserve Room On This Dare :- " & Format(Me.DateTimePicker4.Value.Date, DateFormatShow) & "  To  " & Format(Me.DateTimePicker5.Value.Date, DateFormatShow), MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then
                 Return
             End If
 

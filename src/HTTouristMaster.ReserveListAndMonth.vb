@@ -11,8 +11,8 @@ Partial Public Class HTTouristMaster
         While dr.Read
             Me.ListView3.Items.Add(CStr(dr(0)), h)
             ListView3.Items(h).SubItems.Add(room_name)
-            ListView3.Items(h).SubItems.Add(Format(dr(2), "dd/MM/yyyy"))
-            ListView3.Items(h).SubItems.Add(Format(dr(3), "dd/MM/yyyy"))
+            ListView3.Items(h).SubItems.Add(Format(dr(2), DateFormatShow))
+            ListView3.Items(h).SubItems.Add(Format(dr(3), DateFormatShow))
             ListView3.Items(h).SubItems.Add(IIf(IsDBNull(dr(4)) = True, 0, dr(4)))
             ListView3.Items(h).SubItems.Add(IIf(IsDBNull(dr(5)) = True, "", dr(5)))
             ListView3.Items(h).SubItems.Add(IIf(IsDBNull(dr(6)) = True, "", dr(6)))
