@@ -1,4 +1,4 @@
-' Job 16: the Booking screen (HTTouristMaster), opened from MDI and driven through its own handlers.
+' The Booking screen (HTTouristMaster), opened from MDI and driven through its own handlers.
 Public Class BookingTests
 
     ' Rooms 101, 102 and 103 (rent 1000, TV and AC, all free), then Transection > Booking.

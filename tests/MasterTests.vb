@@ -1,5 +1,5 @@
-' Jobs 6-10, 13-15, 18 and 19: the Master and Transection screens of the first commit, each made as
-' MDI makes it and shown (not ShowDialog, which would block), then driven through its own handlers.
+' The Master and Transection screens, each made as MDI makes it and shown (not ShowDialog, which
+' would block), then driven through its own handlers.
 Public Class MasterTests
 
     ' Selects row index of the list (the last when -1) and presses Enter on it.

@@ -1,6 +1,6 @@
-' Jobs 20, 21 and 23: the Report menu's Bill viewer, the date-range reports of htrptview and the
-' room service and general register viewers, opened as MDI opens them and driven through their
-' own handlers. The viewer's text is the report as drawn.
+' The Report menu's Bill viewer, the date-range reports of htrptview and the room service and
+' general register viewers, opened as MDI opens them and driven through their own handlers. The
+' viewer's text is the report as drawn.
 Public Class ReportTests
 
     ' Two stays written as the Booking screen writes them (check in, deposit 500, check out with

@@ -1,5 +1,4 @@
-' Jobs 11, 12, 17, 20 (Deposite), 22: the screens MDI opens for deposits, rooms to check out,
-' guests, waiters and the restaurant bill.
+' The screens MDI opens for deposits, rooms to check out, guests, waiters and the restaurant bill.
 Public Class ScreenTests
 
     ' Two rooms of bill 5, both still occupied by guest Anil (Status 0); room 103 is free.

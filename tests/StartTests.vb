@@ -1,6 +1,6 @@
 Imports System.Threading
 
-' Jobs 1 to 5: start, database setup, login, the demo check, logoff and exit.
+' Start, database setup, login, the demo check, logoff and exit.
 Public Class StartTests
 
     <Fact>
