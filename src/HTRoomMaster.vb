@@ -55,8 +55,6 @@ Public Class HTRoomMaster
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
-        Dim msg As String
-        msg = ""
         cn.Close()
         ' Locked until NEW or EDIT. SAVE stays disabled so nothing can be inserted from a row
         ' that was only being viewed.

@@ -285,15 +285,8 @@ Partial Public Class HTTouristMaster
 
 #Region "BOOK_ID CheckIn CliCK"
     Private Sub btnCheckIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCheckIn.Click
-        Dim totalRoom As Integer
         Dim currentroomNo As String
-        Dim currentDate As Date
         Dim arDate As Date
-        Dim bool As Boolean
-
-
-        currentDate = Now.Date()
-
 
         currentroomNo = ListView1.SelectedItems(0).SubItems(0).Text
         check_date(TextBox10.Text, DateTimePicker1.Value, DateTimePicker2.Value)
@@ -310,7 +303,6 @@ Partial Public Class HTTouristMaster
             btnCheckOut.Enabled = True
             btnExtraCharge.Enabled = True
             btnRoomChange.Enabled = True
-            totalRoom = 0
             Call CHECKIN()
 
             If (cn.State = ConnectionState.Open) Then cn.Close()
@@ -344,10 +336,6 @@ Partial Public Class HTTouristMaster
             cmd1.Parameters.AddWithValue("@tourist_id", txtTouristId.Text)
             cmd1.Parameters.AddWithValue("@bill_no", txtBillNo.Text)
             cmd1.ExecuteNonQuery()
-
-
-            bool = True
-
 
             ' Vaccant 1 marks the room occupied. The double-click handler reads this flag to
             ' choose between booking and deposit/checkout mode.
@@ -484,7 +472,6 @@ Partial Public Class HTTouristMaster
 
     End Sub
     Private Sub DISPLAY()
-        Dim cmd As New SqlClient.SqlCommand
         Dim cmd1 As New SqlClient.SqlCommand
         Dim dr1 As SqlClient.SqlDataReader
 

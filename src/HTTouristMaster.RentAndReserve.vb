@@ -6,12 +6,11 @@ Partial Public Class HTTouristMaster
 
         Dim rcheckin As Double
         Dim check_in_date, new_check_date As DateTime
-        Dim rcheckin1, discd As Double
+        Dim discd As Double
         Dim no_day As Double
         Dim no_day_diff As Integer
         Dim checkout1 As DateTime
         mcheckbool = True
-        rcheckin1 = 0
         Dim rent As Decimal
         Dim ss As String
 

@@ -46,7 +46,6 @@ Partial Public Class HTTouristMaster
     End Sub
     Private Sub btnallote_same_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnallote_same.Click
         Dim room_name As String
-        Dim bool As Boolean
         Try
             room_name = InputBox("Enter Room Name - ", "Room Allout To Same Party ", "")
             If room_name = "" Then
@@ -106,7 +105,6 @@ Partial Public Class HTTouristMaster
         cn.Open()
         cmd1.ExecuteNonQuery()
         MsgBox(" Process Copmlet, Room Booked")
-        bool = True
         cmd = New SqlCommand("update room_mast set vaccant = 1  where id = '" & room_id & "' ", cn)
         cmd.ExecuteNonQuery()
         cmd3 = New SqlCommand("select MAX(Id) from billing_head ", cn)
@@ -123,8 +121,6 @@ Partial Public Class HTTouristMaster
         Call dtLabelRefresfMonthWise(Val(cmbMonth.SelectedIndex + 1), Val(cmbYear.SelectedIndex + 2007))
     End Sub
     Private Sub dtLabelRefresfMonthWise(ByVal intMonth As Integer, ByVal intyear As Integer)
-        Dim dtNow As Date
-        dtNow = Now.Date
         intTotalday = System.DateTime.DaysInMonth(intyear, intMonth)
         For i = 1 To 31
             If i <= intTotalday Then

@@ -44,7 +44,6 @@ Public Class MDI
     Private Sub btnSetUpDataBase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetUpDataBase.Click
         btnSetUpDataBase.Enabled = False
         Dim cmd As SqlCommand
-        Dim dr As SqlDataReader = Nothing
         Try
             If cn.State = ConnectionState.Open Then
                 cn.Close()

@@ -17,8 +17,6 @@ Public Class UserEntry
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        Dim RowAffacted As Integer = 0
-
         If txtPassword.Text = "" Then
             MsgBox(" Password Is compulsary??")
             Exit Sub

@@ -46,7 +46,6 @@ Public Class frmCostCenterMater
 
     Private Sub btnsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsave.Click
         Dim strname As String
-        Dim intstart As Integer = 0
         If ListView4.Items.Count < 1 Then Exit Sub
         If cn.State = ConnectionState.Open Then cn.Close()
         cn.Open()
