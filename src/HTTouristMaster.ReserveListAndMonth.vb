@@ -118,7 +118,7 @@ Partial Public Class HTTouristMaster
 
     Private Sub cmbMonth_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbMonth.SelectedIndexChanged
         Call VisibleFalse()
-        Call dtLabelRefresfMonthWise(Val(cmbMonth.SelectedIndex + 1), Val(cmbYear.SelectedIndex + 2007))
+        Call dtLabelRefresfMonthWise(cmbMonth.SelectedIndex + 1, cmbYear.SelectedIndex + 2007)
     End Sub
     Private Sub dtLabelRefresfMonthWise(ByVal intMonth As Integer, ByVal intyear As Integer)
         intTotalday = System.DateTime.DaysInMonth(intyear, intMonth)
